@@ -1,0 +1,24 @@
+Option Strict Off
+Option Explicit On
+
+Imports System
+Imports System.Web.Services
+Imports System.Web.Services.Protocols
+Imports System.Xml.Serialization
+
+Namespace wsCancela
+    
+    ''' <summary>
+    ''' Handler signatures for the async calls of the test cancellation service. A handler must
+    ''' match one exactly to attach to its Completed event.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub CancelarCFDICompletedEventHandler(ByVal sender As Object, ByVal e As CancelarCFDICompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub ObtenAcuseCancelacionCompletedEventHandler(ByVal sender As Object, ByVal e As ObtenAcuseCancelacionCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub fnIniciaSesionCompletedEventHandler(ByVal sender As Object, ByVal e As fnIniciaSesionCompletedEventArgs)
+    
+End Namespace
