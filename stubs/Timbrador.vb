@@ -1,0 +1,121 @@
+' Stand-in provider: the shared core. It stamps a CFDI (or a retention) with a new
+' TimbreFiscalDigital, keeps what it stamped, cancels it and reports its status.
+Imports System.Xml
+
+Public Class Registro
+    Public UUID As String
+    Public Xml As String
+    Public RfcEmisor As String
+    Public RfcReceptor As String
+    Public Total As String
+    Public Cancelado As Boolean
+    Public FechaCancelacion As String
+End Class
+
+Public Module Timbrador
+    Public Const NsTfd As String = "http://www.sat.gob.mx/TimbreFiscalDigital"
+    Public Const CodigoCancelado As Integer = 201
+    Public Const CodigoYaCancelado As Integer = 202
+    Public Const CodigoNoEncontrado As Integer = 205
+
+    Private ReadOnly registros As New Dictionary(Of String, Registro)(StringComparer.OrdinalIgnoreCase)
+
+    ''' <summary>
+    ''' Stamps the document: it must be an XML Comprobante (or Retenciones) with an Emisor and no
+    ''' stamp yet. Returns the kept record, or Nothing with the reason in motivo.
+    ''' </summary>
+    Public Function Timbrar(ByVal xml As String, ByRef motivo As String) As Registro
+        Dim documento As New XmlDocument()
+        Try
+            documento.LoadXml(xml)
+        Catch ex As XmlException
+            motivo = "El documento no es XML válido: " & ex.Message
+            Return Nothing
+        End Try
+        Dim raiz As XmlElement = documento.DocumentElement
+        If raiz.LocalName <> "Comprobante" AndAlso raiz.LocalName <> "Retenciones" Then
+            motivo = "El documento no es un cfdi:Comprobante"
+            Return Nothing
+        End If
+        Dim emisor As XmlElement = Hijo(raiz, "Emisor")
+        If emisor Is Nothing Then
+            motivo = "El comprobante no tiene Emisor"
+            Return Nothing
+        End If
+        If raiz.GetElementsByTagName("TimbreFiscalDigital", NsTfd).Count > 0 Then
+            motivo = "El comprobante ya está timbrado"
+            Return Nothing
+        End If
+        Dim complemento As XmlElement = Hijo(raiz, "Complemento")
+        If complemento Is Nothing Then
+            complemento = documento.CreateElement(raiz.Prefix, "Complemento", raiz.NamespaceURI)
+            raiz.AppendChild(complemento)
+        End If
+        Dim registro As New Registro With {
+            .UUID = Guid.NewGuid().ToString().ToUpper(),
+            .RfcEmisor = Atributo(emisor, "Rfc", "rfc", "RfcE", "RFCEmisor"),
+            .RfcReceptor = Atributo(Hijo(raiz, "Receptor"), "Rfc", "rfc", "RfcR", "RFCRecep"),
+            .Total = Atributo(raiz, "Total", "total")}
+        Dim tfd As XmlElement = documento.CreateElement("tfd", "TimbreFiscalDigital", NsTfd)
+        tfd.SetAttribute("Version", "1.1")
+        tfd.SetAttribute("UUID", registro.UUID)
+        tfd.SetAttribute("FechaTimbrado", Date.Now.ToString("yyyy-MM-ddTHH:mm:ss"))
+        tfd.SetAttribute("SelloCFD", Atributo(raiz, "Sello", "sello"))
+        tfd.SetAttribute("NoCertificadoSAT", "00001000000000000000")
+        complemento.AppendChild(tfd)
+        registro.Xml = documento.OuterXml
+        SyncLock registros
+            registros(registro.UUID) = registro
+        End SyncLock
+        Return registro
+    End Function
+
+    ''' <summary>Cancels a stamped UUID: 201 done, 202 already cancelled, 205 not stamped here.</summary>
+    Public Function Cancelar(ByVal uuid As String) As Integer
+        Dim registro As Registro = Buscar(uuid)
+        If registro Is Nothing Then Return CodigoNoEncontrado
+        SyncLock registro
+            If registro.Cancelado Then Return CodigoYaCancelado
+            registro.Cancelado = True
+            registro.FechaCancelacion = Date.Now.ToString("yyyy-MM-ddTHH:mm:ss")
+        End SyncLock
+        Return CodigoCancelado
+    End Function
+
+    Public Function Buscar(ByVal uuid As String) As Registro
+        Dim registro As Registro = Nothing
+        SyncLock registros
+            registros.TryGetValue(If(uuid, "").Trim(), registro)
+        End SyncLock
+        Return registro
+    End Function
+
+    ''' <summary>Vigente, Cancelado or No Encontrado.</summary>
+    Public Function Estado(ByVal uuid As String) As String
+        Dim registro As Registro = Buscar(uuid)
+        If registro Is Nothing Then Return "No Encontrado"
+        Return If(registro.Cancelado, "Cancelado", "Vigente")
+    End Function
+
+    ''' <summary>The acknowledgement of a cancelled UUID.</summary>
+    Public Function Acuse(ByVal registro As Registro) As String
+        Return "<Acuse Fecha=""" & registro.FechaCancelacion & """ RfcEmisor=""" & Soap.Esc(registro.RfcEmisor) & """>" &
+            "<Folios><UUID>" & registro.UUID & "</UUID><EstatusUUID>" & CodigoCancelado & "</EstatusUUID></Folios></Acuse>"
+    End Function
+
+    Private Function Hijo(ByVal padre As XmlElement, ByVal nombre As String) As XmlElement
+        If padre Is Nothing Then Return Nothing
+        For Each nodo As XmlNode In padre.ChildNodes
+            If nodo.NodeType = XmlNodeType.Element AndAlso nodo.LocalName = nombre Then Return CType(nodo, XmlElement)
+        Next
+        Return Nothing
+    End Function
+
+    Private Function Atributo(ByVal elemento As XmlElement, ByVal ParamArray nombres() As String) As String
+        If elemento Is Nothing Then Return ""
+        For Each nombre As String In nombres
+            If elemento.HasAttribute(nombre) Then Return elemento.GetAttribute(nombre)
+        Next
+        Return ""
+    End Function
+End Module
