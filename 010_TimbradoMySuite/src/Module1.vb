@@ -108,9 +108,9 @@ Module Module1
                 Exit Sub
             End If
             If Ambiente = "T" Then
-                cUrl = "https://www.mysuitetest.com/mx.com.fact.wsfront/FactWSFront.asmx"
+                cUrl = My.Settings.FactWSFrontPruebas
             Else
-                cUrl = "https://www.mysuitecfdi.com/mx.com.fact.wsfront/FactWSFront.asmx  "
+                cUrl = My.Settings.FactWSFrontProduccion
             End If
 
             WriteToErrorLog("0020", "url del WS " & cUrl, , 2)
@@ -131,8 +131,7 @@ Module Module1
             System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls
 
             WriteToErrorLog("0050", "Carga certificado", , 2)
-            cert = New X509Certificate2()
-            cert.Import(llavePrivada, claveLlavePrivada, X509KeyStorageFlags.DefaultKeySet)
+            cert = New X509Certificate2(llavePrivada, claveLlavePrivada, X509KeyStorageFlags.DefaultKeySet)
 
             total = comprobante.Length
             Call progresPro(total)
