@@ -18,13 +18,12 @@ Public Module MySuite
             Case "CANCEL_CFDI"
                 Dim cancelacion As New XmlDocument()
                 cancelacion.LoadXml(datos)
-                If cancelacion.GetElementsByTagName("Signature", "http://www.w3.org/2000/09/xmldsig#").Count = 0 Then
-                    Return Responder(False, "Solicitud rechazada", "Firme la solicitud de cancelación", "La solicitud no tiene firma", "")
-                End If
-                Dim uuid As String = Soap.Valor(cancelacion.DocumentElement, "UUID")
-                Select Case Timbrador.Cancelar(uuid)
+                Dim uuid As String = Nothing
+                Select Case Timbrador.CancelarSolicitud(cancelacion, uuid)
                     Case Timbrador.CodigoCancelado
                         Return Responder(True, "Comprobante cancelado", "", uuid, Timbrador.Acuse(Timbrador.Buscar(uuid)))
+                    Case Timbrador.CodigoSinFirma
+                        Return Responder(False, "Solicitud rechazada", "Firme la solicitud de cancelación", "302 La solicitud no tiene firma", "")
                     Case Timbrador.CodigoYaCancelado
                         Return Responder(False, "Comprobante previamente cancelado", "Consulte el acuse", "202 " & uuid, "")
                     Case Else

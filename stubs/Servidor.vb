@@ -43,7 +43,8 @@ End Class
 Public Module Servidor
     Public ReadOnly Partes As New Dictionary(Of String, Func(Of Peticion, Respuesta)) From {
         {"003", AddressOf SelvaDex.Atender},
-        {"010", AddressOf MySuite.Atender}
+        {"010", AddressOf MySuite.Atender},
+        {"014", AddressOf Galbetix.Atender}
     }
 
     Private oyente As HttpListener

@@ -17,6 +17,7 @@ Public Module Timbrador
     Public Const CodigoCancelado As Integer = 201
     Public Const CodigoYaCancelado As Integer = 202
     Public Const CodigoNoEncontrado As Integer = 205
+    Public Const CodigoSinFirma As Integer = 302
 
     Private ReadOnly registros As New Dictionary(Of String, Registro)(StringComparer.OrdinalIgnoreCase)
 
@@ -80,6 +81,17 @@ Public Module Timbrador
             registro.FechaCancelacion = Date.Now.ToString("yyyy-MM-ddTHH:mm:ss")
         End SyncLock
         Return CodigoCancelado
+    End Function
+
+    ''' <summary>
+    ''' Cancels the UUID of a signed Cancelacion request (a UUID element or a Folio's UUID
+    ''' attribute); one without an XML-DSig Signature gets 302.
+    ''' </summary>
+    Public Function CancelarSolicitud(ByVal solicitud As XmlDocument, ByRef uuid As String) As Integer
+        Dim folio As XmlElement = CType(solicitud.GetElementsByTagName("Folio", "*").Item(0), XmlElement)
+        uuid = If(folio IsNot Nothing AndAlso folio.HasAttribute("UUID"), folio.GetAttribute("UUID"), Soap.Valor(solicitud.DocumentElement, "UUID"))
+        If solicitud.GetElementsByTagName("Signature", "http://www.w3.org/2000/09/xmldsig#").Count = 0 Then Return CodigoSinFirma
+        Return Cancelar(uuid)
     End Function
 
     Public Function Buscar(ByVal uuid As String) As Registro

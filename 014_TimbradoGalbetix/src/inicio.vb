@@ -196,21 +196,19 @@ Public Class inicio
                 WriteToErrorLog("0010", "Encabezado para solicitud de timbrado " & DateTime.Now.ToString(), "", 2)
                 ' Only "T" selects the test host; any other flag value goes to production.
                 If Flag = "T" Then  'Ambiente de pruebas
-                    Solicitud = CType(WebRequest.Create("https://pruebastfd.galbetix.com:7070"), HttpWebRequest)
+                    Solicitud = CType(WebRequest.Create(My.Settings.TimbradoPruebas), HttpWebRequest)
                     Solicitud.Headers.Add("SOAPAction", """urn:TimbradoCFD""")
                     Solicitud.Headers.Add("Customerkey", passPAC) 'Key del cliente autenticador del servicio
                     Solicitud.Method = "POST"
                     Solicitud.ContentType = "text/xml;charset=UTF-8"
                     Solicitud.UserAgent = "Apache-HttpClient/4.1.1 (java 1.5)"
-                    Solicitud.Host = "pruebastfd.galbetix.com:7070"
                 Else   'Ambiente de producción
-                    Solicitud = CType(WebRequest.Create("https://timbrador.galbetix.com:7070"), HttpWebRequest)
+                    Solicitud = CType(WebRequest.Create(My.Settings.TimbradoProduccion), HttpWebRequest)
                     Solicitud.Headers.Add("SOAPAction", """urn:TimbradoCFD""")
                     Solicitud.Headers.Add("Customerkey", passPAC) 'Key del cliente autenticador del servicio
                     Solicitud.Method = "POST"
                     Solicitud.ContentType = "text/xml;charset=UTF-8"
                     Solicitud.UserAgent = "Apache-HttpClient/4.1.1 (java 1.5)"
-                    Solicitud.Host = "timbrador.galbetix.com:7070"
                 End If
 
                 ' Fields from ParamProxy: 0 = "1" turns the proxy on, 1 = host, 2 = port, 3 = "1"
@@ -328,21 +326,19 @@ Public Class inicio
                 End If
 
                 If Flag = "T" Then  'Ambiente de pruebas
-                    Solicitud = CType(WebRequest.Create("https://pruebastfd.galbetix.com:8081"), HttpWebRequest)
+                    Solicitud = CType(WebRequest.Create(My.Settings.CancelacionPruebas), HttpWebRequest)
                     Solicitud.Headers.Add("SOAPAction", """http://cancelacfd.sat.gob.mx/ICancelaCFDBinding/CancelaCFD""")
-                    Solicitud.Headers.Add("Customerkey", CveCertif) 'Key del cliente autenticador del servicio
+                    Solicitud.Headers.Add("Customerkey", passPAC) 'Key del cliente autenticador del servicio
                     Solicitud.Method = "POST"
                     Solicitud.ContentType = "text/xml;charset=UTF-8"
                     Solicitud.UserAgent = "Apache-HttpClient/4.1.1 (java 1.5)"
-                    Solicitud.Host = "pruebastfd.galbetix.com:8081"
                 Else   'Ambiente de producción
-                    Solicitud = CType(WebRequest.Create("https://timbrador.galbetix.com:8081"), HttpWebRequest)
+                    Solicitud = CType(WebRequest.Create(My.Settings.CancelacionProduccion), HttpWebRequest)
                     Solicitud.Headers.Add("SOAPAction", """http://cancelacfd.sat.gob.mx/ICancelaCFDBinding/CancelaCFD""")
-                    Solicitud.Headers.Add("Customerkey", CveCertif) 'Key del cliente autenticador del servicio
+                    Solicitud.Headers.Add("Customerkey", passPAC) 'Key del cliente autenticador del servicio
                     Solicitud.Method = "POST"
                     Solicitud.ContentType = "text/xml;charset=UTF-8"
                     Solicitud.UserAgent = "Apache-HttpClient/4.1.1 (java 1.5)"
-                    Solicitud.Host = "timbrador.galbetix.com:8081"
                 End If
 
                 If aParamProxy(0) = "1" Then '¿Se utiliza proxy?
@@ -368,7 +364,7 @@ Public Class inicio
 
                 'Aplicar Xml-Signature
                 WriteToErrorLog("1030", "Generar firmar para petición", "", 2)
-                Firma(dRuta, sArchivo, Certificado, KeyCertif, passPAC, cMotivoCancelacion, cUUIDSustituye)
+                Firma(dRuta, sArchivo, Certificado, KeyCertif, CveCertif, cMotivoCancelacion, cUUIDSustituye)
 
                 Archivo_01 = Replace(sArchivo, ".xml", "_firma.xml")
 
@@ -457,10 +453,10 @@ Public Class inicio
                 'Aplica cuando es consulta individual
 
                 If Flag = "T" Then
-                    adr = "https://pruebastfd.galbetix.com:8081/cancela/consultaSoap/"
+                    adr = My.Settings.ConsultaPruebas
                     Solicitud = CType(WebRequest.Create(adr), HttpWebRequest)
                 Else
-                    adr = "https://timbrador.galbetix.com:8081/cancela/consultaSoap/"
+                    adr = My.Settings.ConsultaProduccion
                     Solicitud = CType(WebRequest.Create(adr), HttpWebRequest)
                 End If
                 Solicitud.Headers.Add("SOAPAction", """http://tempuri.org/IConsultaCFDIService/Consulta""")
@@ -491,9 +487,9 @@ Public Class inicio
             ElseIf Opcion = "S" Then
                 Dim Solicitud As HttpWebRequest
                 If Flag = "T" Then 'Ambiente de pruebas
-                    Solicitud = CType(WebRequest.Create("https://pruebastfd.galbetix.com:8081"), HttpWebRequest)
+                    Solicitud = CType(WebRequest.Create(My.Settings.CancelacionPruebas), HttpWebRequest)
                 Else 'Ambiente de producción
-                    Solicitud = CType(WebRequest.Create("https://timbrador.galbetix.com:8081"), HttpWebRequest)
+                    Solicitud = CType(WebRequest.Create(My.Settings.CancelacionProduccion), HttpWebRequest)
                 End If
                 Solicitud.Headers.Add("SOAPAction", """http://cancelacfd.sat.gob.mx/ICancelaCFDBinding/CancelaCFD""")
                 Solicitud.Headers.Add("Customerkey", passPAC) 'Key del cliente autenticador del servicio
@@ -1028,8 +1024,10 @@ Public Class inicio
         Dim stream As FileStream
         Dim writer As StreamWriter
 
-        ' Every entry also goes to the console.
+        ' Every entry also goes to the console; the file only takes levels up to the stored one
+        ' (NOLOG=0, default 1, LOGDET=2).
         Console.WriteLine(msg & " " & stkTrace)
+        If nErrLog > nTipLog Then Exit Sub
 
         If Not Directory.Exists(Application.StartupPath & "\Errores\") Then
             Directory.CreateDirectory(Application.StartupPath & "\Errores\")

@@ -82,6 +82,19 @@ Public Module Arnes
         Return If(File.Exists(archivo), File.ReadAllText(archivo), "")
     End Function
 
+    ''' <summary>
+    ''' Writes a CFDI sample stamped by the stand-in into the folder, as a user holds it after a
+    ''' stamp; returns its UUID.
+    ''' </summary>
+    Public Function Timbrado(ByVal carpeta As String, ByVal nombre As String, Optional ByVal dato As String = "cfdi1.xml") As String
+        Dim motivo As String = Nothing
+        Dim registro As StandIn.Registro = StandIn.Timbrador.Timbrar(File.ReadAllText(Datos(dato)), motivo)
+        Dim destino As String = Path.Combine(carpeta, nombre)
+        Directory.CreateDirectory(Path.GetDirectoryName(destino))
+        File.WriteAllText(destino, registro.Xml)
+        Return registro.UUID
+    End Function
+
     ''' <summary>The UUID of the tfd:TimbreFiscalDigital in a text, or "".</summary>
     Public Function UUIDDe(ByVal texto As String) As String
         Dim encontrado = Text.RegularExpressions.Regex.Match(texto, "UUID=""([0-9A-Fa-f-]{36})""")
