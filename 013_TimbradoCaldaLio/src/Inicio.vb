@@ -209,7 +209,7 @@ Public Class Inicio
                     System.IO.File.WriteAllText(RuTaLoG & Archivo & ".out", rDoc.InnerXml)
                     WriteToErrorLog("0006", "Error al timbrar: " & nl.Item(0).InnerXml, , 1)
                 Catch ex As Exception ' Error al proceso de Timbrado general
-                    System.IO.File.WriteAllText(RuTaLoG & Archivo & ".xml.out", ex.Message)
+                    System.IO.File.WriteAllText(RuTaLoG & Archivo & ".out", ex.Message)
                     WriteToErrorLog("0007", ex.Message, , 1)
                 End Try
             ElseIf Opcion = "C" Then ' Verifica la Cancelación del documento
