@@ -2,7 +2,6 @@
 ' http://impl.controllers.massive.fe.minovio.com/, SOAPAction "", unqualified children. Stamping
 ' (StampCFDBytes, StampRetention) answers the stamped document in stampedDocument; cancelling
 ' (CancelCFDi, CancelRetention) answers a CancelacionResponse in cancelResponse, both base64.
-Imports System.Security.Cryptography.X509Certificates
 Imports System.Text
 Imports System.Text.RegularExpressions
 Imports System.Xml
@@ -38,17 +37,14 @@ Public Module CaldaLio
     Private Function Cancelar(ByVal operacion As XmlElement) As String
         Dim uuid As String = Soap.Valor(operacion, "uuid")
         Dim codigo As Integer
-        Try
-            Dim certificado As New X509Certificate2(Convert.FromBase64String(Soap.Valor(operacion, "certificate")), Soap.Valor(operacion, "certPass"))
-            Dim registro As Registro = Timbrador.Buscar(uuid)
-            If registro IsNot Nothing AndAlso registro.RfcEmisor <> Soap.Valor(operacion, "fiscalCode") Then
-                codigo = 203
-            Else
-                codigo = Timbrador.Cancelar(uuid)
-            End If
-        Catch ex As Exception When TypeOf ex Is Security.Cryptography.CryptographicException OrElse TypeOf ex Is FormatException
+        Dim registro As Registro = Timbrador.Buscar(uuid)
+        If Not Timbrador.PfxValido(Convert.FromBase64String(If(Soap.Valor(operacion, "certificate"), "")), Soap.Valor(operacion, "certPass")) Then
             codigo = 305
-        End Try
+        ElseIf registro IsNot Nothing AndAlso registro.RfcEmisor <> Soap.Valor(operacion, "fiscalCode") Then
+            codigo = 203
+        Else
+            codigo = Timbrador.Cancelar(uuid)
+        End If
         Dim acuse As String = If(codigo = Timbrador.CodigoCancelado, Timbrador.Acuse(Timbrador.Buscar(uuid)), "")
         Return "<CancelacionResponse code=""" & codigo & """ uuid=""" & Soap.Esc(uuid) & """>" & acuse & "</CancelacionResponse>"
     End Function

@@ -35,6 +35,12 @@ Public Module Soap
             "<soap:Body" & atributosBody & ">" & cuerpo & "</soap:Body></soap:Envelope>"
     End Function
 
+    ''' <summary>A document/literal reply: operacionResponse/operacionResult holding the content.</summary>
+    Public Function Resultado(ByVal operacion As String, ByVal contenido As String, Optional ByVal ns As String = "http://tempuri.org/") As Respuesta
+        Return New Respuesta(Sobre11("<" & operacion & "Response xmlns=""" & ns & """><" & operacion & "Result>" & contenido &
+            "</" & operacion & "Result></" & operacion & "Response>"))
+    End Function
+
     Public Function Falla(ByVal mensaje As String) As String
         Return Sobre11("<soap:Fault><faultcode>soap:Server</faultcode><faultstring>" & Esc(mensaje) & "</faultstring></soap:Fault>")
     End Function

@@ -94,6 +94,16 @@ Public Module Timbrador
         Return Cancelar(uuid)
     End Function
 
+    ''' <summary>True when the bytes are a PKCS#12 file that opens with the password.</summary>
+    Public Function PfxValido(ByVal pfx() As Byte, ByVal clave As String) As Boolean
+        Try
+            Dim certificado As New Security.Cryptography.X509Certificates.X509Certificate2(pfx, clave)
+            Return certificado.HasPrivateKey
+        Catch ex As Security.Cryptography.CryptographicException
+            Return False
+        End Try
+    End Function
+
     Public Function Buscar(ByVal uuid As String) As Registro
         Dim registro As Registro = Nothing
         SyncLock registros
