@@ -46,6 +46,7 @@ Public Module Servidor
         {"008", AddressOf Norlalin.Atender},
         {"009", AddressOf SynoNor.Atender},
         {"010", AddressOf MySuite.Atender},
+        {"011", AddressOf Fenbevel.Atender},
         {"013", AddressOf CaldaLio.Atender},
         {"014", AddressOf Galbetix.Atender}
     }

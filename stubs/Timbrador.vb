@@ -16,6 +16,7 @@ Public Module Timbrador
     Public Const NsTfd As String = "http://www.sat.gob.mx/TimbreFiscalDigital"
     Public Const CodigoCancelado As Integer = 201
     Public Const CodigoYaCancelado As Integer = 202
+    Public Const CodigoNoCorresponde As Integer = 203
     Public Const CodigoNoEncontrado As Integer = 205
     Public Const CodigoSinFirma As Integer = 302
 
@@ -121,8 +122,28 @@ Public Module Timbrador
 
     ''' <summary>The acknowledgement of a cancelled UUID.</summary>
     Public Function Acuse(ByVal registro As Registro) As String
-        Return "<Acuse Fecha=""" & registro.FechaCancelacion & """ RfcEmisor=""" & Soap.Esc(registro.RfcEmisor) & """>" &
-            "<Folios><UUID>" & registro.UUID & "</UUID><EstatusUUID>" & CodigoCancelado & "</EstatusUUID></Folios></Acuse>"
+        Return AcuseDe(registro.RfcEmisor, registro.FechaCancelacion, Folio(registro.UUID, CodigoCancelado))
+    End Function
+
+    Public Function AcuseDe(ByVal rfcEmisor As String, ByVal fecha As String, ByVal folios As String) As String
+        Return "<Acuse Fecha=""" & fecha & """ RfcEmisor=""" & Soap.Esc(rfcEmisor) & """>" & folios & "</Acuse>"
+    End Function
+
+    Public Function Folio(ByVal uuid As String, ByVal codigo As Integer) As String
+        Return "<Folios><UUID>" & Soap.Esc(uuid) & "</UUID><EstatusUUID>" & codigo & "</EstatusUUID></Folios>"
+    End Function
+
+    ''' <summary>
+    ''' Cancels with a CSD given as its .cer bytes: the certificate must be the emitter's (its
+    ''' subject names the RFC), else 203.
+    ''' </summary>
+    Public Function CancelarConCertificado(ByVal uuid As String, ByVal cer() As Byte) As Integer
+        Dim registro As Registro = Buscar(uuid)
+        If registro IsNot Nothing Then
+            Dim certificado As New Security.Cryptography.X509Certificates.X509Certificate2(cer)
+            If Not certificado.Subject.Contains(registro.RfcEmisor) Then Return CodigoNoCorresponde
+        End If
+        Return Cancelar(uuid)
     End Function
 
     Private Function Hijo(ByVal padre As XmlElement, ByVal nombre As String) As XmlElement
