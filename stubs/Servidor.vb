@@ -42,6 +42,7 @@ End Class
 
 Public Module Servidor
     Public ReadOnly Partes As New Dictionary(Of String, Func(Of Peticion, Respuesta)) From {
+        {"001", AddressOf Privovan.Atender},
         {"003", AddressOf SelvaDex.Atender},
         {"008", AddressOf Norlalin.Atender},
         {"009", AddressOf SynoNor.Atender},

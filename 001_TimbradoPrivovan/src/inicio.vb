@@ -1,0 +1,66 @@
+Imports System.IO
+Imports System.Security.Cryptography.X509Certificates
+Imports System.Text
+Imports System.Xml
+
+''' <summary>
+''' Start of the part: stamps (option T), cancels (C) or queries the cancellation status (E) of
+''' one CFDI with the test (flag T) or production (flag P) service; the result goes to
+''' &lt;file&gt;.out.
+''' </summary>
+Public Class inicio
+    Shared Sub Main()
+        Dim opcion As String = "T"
+        Dim args() As String = LeeArgumentos(opcion)
+        If args Is Nothing Then Return
+        Dim usuarioPAC As String = args(1), passPAC As String = args(2), Archivo As String = Application.StartupPath & "\" & args(3)
+        Dim servicio As Object
+        If args(4) = "P" Then
+            servicio = New WSTimbradoProd.TimbradoCFDServiceExternal
+        Else
+            servicio = New WSTimbrado.TimbradoCFDServiceExternal
+        End If
+        WriteToErrorLog("0000", Date.Now.ToString() & " " & opcion & " " & args(4))
+        If Not File.Exists(Archivo) Then
+            WriteToErrorLog("0010", "No existe el archivo " & Archivo)
+            Return
+        End If
+        Dim comprobante As New XmlDocument
+        comprobante.Load(Archivo)
+        Dim uuid As String = Dato(comprobante, "tfd:TimbreFiscalDigital", "UUID")
+        Try
+            If opcion = "T" Then
+                WriteToErrorLog("0020", "Timbrado " & args(3))
+                File.WriteAllText(Archivo & ".out", servicio.TimbradoCFDStrXML(comprobante.OuterXml, usuarioPAC, passPAC))
+                WriteToErrorLog("0030", "Respuesta de timbrado guardada")
+            ElseIf uuid = "" Then
+                WriteToErrorLog("1010", "El CFDi no contiene TFD")
+            ElseIf opcion = "C" Then
+                WriteToErrorLog("1020", "Cancelación " & uuid)
+                Dim solicitud As String = "<Cancelacion xmlns=""http://cancelacfd.sat.gob.mx"" Fecha=""" & Date.Now.ToString("yyyy-MM-ddTHH:mm:ss") &
+                    """ RfcEmisor=""" & Dato(comprobante, "cfdi:Emisor", "Rfc") & """><Folios><UUID>" & uuid & "</UUID></Folios></Cancelacion>"
+                Dim certificado As New X509Certificate2(Application.StartupPath & "\" & args(6), args(7))
+                Dim firmada As String = Sign.signatureXmlP(solicitud, certificado)
+                File.WriteAllText(Archivo & ".out", servicio.EnviarXmlCancelacionCFDIUsr(Encoding.UTF8.GetBytes(firmada), usuarioPAC, passPAC))
+                WriteToErrorLog("1030", "Respuesta de cancelación guardada")
+            ElseIf opcion = "E" Then
+                WriteToErrorLog("2020", "Consulta de cancelación " & uuid)
+                Dim respuesta As New XmlDocument
+                respuesta.LoadXml(servicio.ConsultaCancelacionCFDIUsr(New String() {uuid}, usuarioPAC, passPAC))
+                Dim resultado As New ClsCancela
+                resultado.acuse = respuesta.OuterXml
+                resultado.codEstatus = respuesta.DocumentElement.GetAttribute("CodEstatus")
+                resultado.mensaje = respuesta.DocumentElement.GetAttribute("Mensaje")
+                resultado.folios = New folio(0) {}
+                resultado.folios(0).uuid = uuid
+                resultado.folios(0).estatusUUID = Dato(respuesta, "Folio", "EstatusUUID")
+                resultado.folios(0).mensaje = Dato(respuesta, "Folio", "Mensaje")
+                GrabaXml(Archivo & ".out", resultado)
+                WriteToErrorLog("2030", "Consulta realizada: " & resultado.folios(0).mensaje)
+            End If
+        Catch ex As Exception
+            File.WriteAllText(Archivo & ".out", ex.Message)
+            WriteToErrorLog("0990", "Error en WS: " & ex.Message)
+        End Try
+    End Sub
+End Class
