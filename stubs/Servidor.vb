@@ -43,6 +43,7 @@ End Class
 Public Module Servidor
     Public ReadOnly Partes As New Dictionary(Of String, Func(Of Peticion, Respuesta)) From {
         {"001", AddressOf Privovan.Atender},
+        {"002", AddressOf Syrelin.Atender},
         {"003", AddressOf SelvaDex.Atender},
         {"008", AddressOf Norlalin.Atender},
         {"009", AddressOf SynoNor.Atender},
