@@ -49,6 +49,7 @@ Public Module Servidor
         {"009", AddressOf SynoNor.Atender},
         {"010", AddressOf MySuite.Atender},
         {"011", AddressOf Fenbevel.Atender},
+        {"012", AddressOf SolucionFactible.Atender},
         {"013", AddressOf CaldaLio.Atender},
         {"014", AddressOf Galbetix.Atender}
     }
