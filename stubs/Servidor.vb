@@ -45,6 +45,7 @@ Public Module Servidor
         {"001", AddressOf Privovan.Atender},
         {"002", AddressOf Syrelin.Atender},
         {"003", AddressOf SelvaDex.Atender},
+        {"004", AddressOf Sifen.Atender},
         {"007", AddressOf Edicom.Atender},
         {"008", AddressOf Norlalin.Atender},
         {"009", AddressOf SynoNor.Atender},

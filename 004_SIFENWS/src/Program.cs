@@ -173,7 +173,9 @@ namespace SIFENWS
             Logger.Info("Salvando resposta final em XML");
             // The reply goes to args[0] + args[1] + ".out" without the subfolder, e.g. "C:\\in\\"
             // + "f1.xml" gives "C:\\in\\f1.xml.out".
-            docResp.Save(strPath + strArchivoStatus + ".out");
+            // Signing only ("A") sends nothing, so there is no reply to save.
+            if (docResp.DocumentElement != null)
+                docResp.Save(strPath + strArchivoStatus + ".out");
             Logger.Info("Execução finalizada. Program");
         }
     }
