@@ -46,6 +46,7 @@ Public Module Servidor
         {"002", AddressOf Syrelin.Atender},
         {"003", AddressOf SelvaDex.Atender},
         {"004", AddressOf Sifen.Atender},
+        {"006", AddressOf Obbelor.Atender},
         {"007", AddressOf Edicom.Atender},
         {"008", AddressOf Norlalin.Atender},
         {"009", AddressOf SynoNor.Atender},
