@@ -34,6 +34,28 @@ Friend Module Comun
         File.AppendAllText(Application.StartupPath & "\Errores\errlog.txt", msg & " " & stkTrace & vbCrLf)
     End Sub
 
+    ''' <summary>
+    ''' Logs the run, then loads the file named by the third argument from the exe's folder into
+    ''' Archivo; Nothing (logged) when it does not exist.
+    ''' </summary>
+    Friend Function LeeComprobante(ByVal args() As String, ByVal opcion As String, ByRef Archivo As String) As XmlDocument
+        Archivo = Application.StartupPath & "\" & args(3)
+        WriteToErrorLog("0000", Date.Now.ToString() & " " & opcion & " " & args(4))
+        If Not File.Exists(Archivo) Then
+            WriteToErrorLog("0010", "No existe el archivo " & Archivo)
+            Return Nothing
+        End If
+        Dim comprobante As New XmlDocument
+        comprobante.Load(Archivo)
+        Return comprobante
+    End Function
+
+    ''' <summary>The SAT cancellation request (unsigned) for one UUID of the CFDI's Emisor.</summary>
+    Friend Function SolicitudCancelacion(ByVal comprobante As XmlDocument, ByVal uuid As String) As String
+        Return "<Cancelacion xmlns=""http://cancelacfd.sat.gob.mx"" Fecha=""" & Date.Now.ToString("yyyy-MM-ddTHH:mm:ss") &
+            """ RfcEmisor=""" & Dato(comprobante, "cfdi:Emisor", "Rfc") & """><Folios><UUID>" & uuid & "</UUID></Folios></Cancelacion>"
+    End Function
+
     ''' <summary>An attribute of the first element of that prefixed name, or "" when there is none.</summary>
     Friend Function Dato(ByVal comprobante As XmlDocument, ByVal elemento As String, ByVal atributo As String) As String
         Dim nodo As XmlElement = CType(comprobante.GetElementsByTagName(elemento).Item(0), XmlElement)

@@ -10,23 +10,18 @@ Imports System.Xml
 ''' </summary>
 Public Class inicio
     Shared Sub Main()
-        Dim opcion As String = "T"
+        Dim opcion As String = "T", Archivo As String = Nothing
         Dim args() As String = LeeArgumentos(opcion)
         If args Is Nothing Then Return
-        Dim usuarioPAC As String = args(1), passPAC As String = args(2), Archivo As String = Application.StartupPath & "\" & args(3)
+        Dim usuarioPAC As String = args(1), passPAC As String = args(2)
         Dim servicio As Object
         If args(4) = "P" Then
             servicio = New WSTimbradoProd.TimbradoCFDServiceExternal
         Else
             servicio = New WSTimbrado.TimbradoCFDServiceExternal
         End If
-        WriteToErrorLog("0000", Date.Now.ToString() & " " & opcion & " " & args(4))
-        If Not File.Exists(Archivo) Then
-            WriteToErrorLog("0010", "No existe el archivo " & Archivo)
-            Return
-        End If
-        Dim comprobante As New XmlDocument
-        comprobante.Load(Archivo)
+        Dim comprobante As XmlDocument = LeeComprobante(args, opcion, Archivo)
+        If comprobante Is Nothing Then Return
         Dim uuid As String = Dato(comprobante, "tfd:TimbreFiscalDigital", "UUID")
         Try
             If opcion = "T" Then
@@ -37,8 +32,7 @@ Public Class inicio
                 WriteToErrorLog("1010", "El CFDi no contiene TFD")
             ElseIf opcion = "C" Then
                 WriteToErrorLog("1020", "Cancelación " & uuid)
-                Dim solicitud As String = "<Cancelacion xmlns=""http://cancelacfd.sat.gob.mx"" Fecha=""" & Date.Now.ToString("yyyy-MM-ddTHH:mm:ss") &
-                    """ RfcEmisor=""" & Dato(comprobante, "cfdi:Emisor", "Rfc") & """><Folios><UUID>" & uuid & "</UUID></Folios></Cancelacion>"
+                Dim solicitud As String = SolicitudCancelacion(comprobante, uuid)
                 Dim certificado As New X509Certificate2(Application.StartupPath & "\" & args(6), args(7))
                 Dim firmada As String = Sign.signatureXmlP(solicitud, certificado)
                 File.WriteAllText(Archivo & ".out", servicio.EnviarXmlCancelacionCFDIUsr(Encoding.UTF8.GetBytes(firmada), usuarioPAC, passPAC))

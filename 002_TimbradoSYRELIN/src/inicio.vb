@@ -8,17 +8,12 @@ Imports System.Xml
 ''' </summary>
 Public Class inicio
     Shared Sub Main()
-        Dim opcion As String = "T"
+        Dim opcion As String = "T", Archivo As String = Nothing
         Dim args() As String = LeeArgumentos(opcion)
         If args Is Nothing Then Return
-        Dim usuarioPAC As String = args(1), passPAC As String = args(2), Archivo As String = Application.StartupPath & "\" & args(3)
-        WriteToErrorLog("0000", Date.Now.ToString() & " " & opcion & " " & args(4))
-        If Not File.Exists(Archivo) Then
-            WriteToErrorLog("0010", "No existe el archivo " & Archivo)
-            Return
-        End If
-        Dim comprobante As New XmlDocument
-        comprobante.Load(Archivo)
+        Dim usuarioPAC As String = args(1), passPAC As String = args(2)
+        Dim comprobante As XmlDocument = LeeComprobante(args, opcion, Archivo)
+        If comprobante Is Nothing Then Return
         Try
             If opcion = "T" Then
                 WriteToErrorLog("0020", "Timbrado " & args(3))
@@ -53,8 +48,7 @@ Public Class inicio
                 WriteToErrorLog("1020", "Cancelación " & uuid)
                 Dim servicio As New mx.com.timbrado.cfdi.CancelaService
                 servicio.AuthenticationHeaderValue = New mx.com.timbrado.cfdi.AuthenticationHeader With {.UserName = usuarioPAC, .Password = passPAC}
-                Dim solicitud As String = "<Cancelacion xmlns=""http://cancelacfd.sat.gob.mx"" Fecha=""" & Date.Now.ToString("yyyy-MM-ddTHH:mm:ss") &
-                    """ RfcEmisor=""" & Dato(comprobante, "cfdi:Emisor", "Rfc") & """><Folios><UUID>" & uuid & "</UUID></Folios></Cancelacion>"
+                Dim solicitud As String = SolicitudCancelacion(comprobante, uuid)
                 File.WriteAllText(Archivo & ".out", servicio.CancelaCFDIs(Encoding.UTF8.GetBytes(solicitud)))
                 WriteToErrorLog("1030", "Respuesta de cancelación guardada")
             End If

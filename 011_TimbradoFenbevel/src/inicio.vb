@@ -7,23 +7,18 @@ Imports System.Xml
 ''' </summary>
 Public Class inicio
     Shared Sub Main()
-        Dim opcion As String = "T"
+        Dim opcion As String = "T", Archivo As String = Nothing
         Dim args() As String = LeeArgumentos(opcion)
         If args Is Nothing Then Return
-        Dim usuarioPAC As String = args(1), passPAC As String = args(2), Archivo As String = Application.StartupPath & "\" & args(3)
+        Dim usuarioPAC As String = args(1), passPAC As String = args(2)
         Dim servicio As Object
         If args(4) = "P" Then
             servicio = New timbradoP.TimbradoServiceService
         Else
             servicio = New timbradoT.TimbradoServiceService
         End If
-        WriteToErrorLog("0000", Date.Now.ToString() & " " & opcion & " " & args(4))
-        If Not File.Exists(Archivo) Then
-            WriteToErrorLog("0010", "No existe el archivo " & Archivo)
-            Return
-        End If
-        Dim comprobante As New XmlDocument
-        comprobante.Load(Archivo)
+        Dim comprobante As XmlDocument = LeeComprobante(args, opcion, Archivo)
+        If comprobante Is Nothing Then Return
         Try
             If opcion = "T" Then
                 WriteToErrorLog("0020", "Timbrado " & args(3))

@@ -7,17 +7,11 @@ Imports System.Xml
 ''' </summary>
 Public Class inicio
     Shared Sub Main()
-        Dim opcion As String = "C"
+        Dim opcion As String = "C", Archivo As String = Nothing
         Dim args() As String = LeeArgumentos(opcion)
         If args Is Nothing Then Return
-        Dim Archivo As String = Application.StartupPath & "\" & args(3)
-        WriteToErrorLog("0000", Date.Now.ToString() & " " & opcion & " " & args(4))
-        If Not File.Exists(Archivo) Then
-            WriteToErrorLog("0010", "No existe el archivo " & Archivo)
-            Return
-        End If
-        Dim comprobante As New XmlDocument
-        comprobante.Load(Archivo)
+        Dim comprobante As XmlDocument = LeeComprobante(args, opcion, Archivo)
+        If comprobante Is Nothing Then Return
         Dim uuid As String = Dato(comprobante, "tfd:TimbreFiscalDigital", "UUID")
         If opcion <> "C" OrElse uuid = "" Then
             WriteToErrorLog("1010", "Sólo se cancelan CFDi con TFD (opción C)")
