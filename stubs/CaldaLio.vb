@@ -37,13 +37,10 @@ Public Module CaldaLio
     Private Function Cancelar(ByVal operacion As XmlElement) As String
         Dim uuid As String = Soap.Valor(operacion, "uuid")
         Dim codigo As Integer
-        Dim registro As Registro = Timbrador.Buscar(uuid)
         If Not Timbrador.PfxValido(Convert.FromBase64String(If(Soap.Valor(operacion, "certificate"), "")), Soap.Valor(operacion, "certPass")) Then
             codigo = 305
-        ElseIf registro IsNot Nothing AndAlso registro.RfcEmisor <> Soap.Valor(operacion, "fiscalCode") Then
-            codigo = 203
         Else
-            codigo = Timbrador.Cancelar(uuid)
+            codigo = Timbrador.CancelarDelEmisor(uuid, Soap.Valor(operacion, "fiscalCode"))
         End If
         Dim acuse As String = If(codigo = Timbrador.CodigoCancelado, Timbrador.Acuse(Timbrador.Buscar(uuid)), "")
         Return "<CancelacionResponse code=""" & codigo & """ uuid=""" & Soap.Esc(uuid) & """>" & acuse & "</CancelacionResponse>"

@@ -22,18 +22,15 @@ Public Module Edicom
                 End If
                 Dim folios As String = "", uuids As String = ""
                 For Each uuid As XmlNode In operacion.GetElementsByTagName("uuid", Ns)
-                    Dim registro As Registro = Timbrador.Buscar(uuid.InnerText)
-                    Dim codigo As Integer = If(registro IsNot Nothing AndAlso registro.RfcEmisor <> Soap.Valor(operacion, "rfc"), Timbrador.CodigoNoCorresponde, Timbrador.Cancelar(uuid.InnerText))
-                    folios &= Timbrador.Folio(uuid.InnerText, codigo)
+                    folios &= Timbrador.Folio(uuid.InnerText, Timbrador.CancelarDelEmisor(uuid.InnerText, Soap.Valor(operacion, "rfc")))
                     uuids &= "<uuids>" & Soap.Esc(uuid.InnerText) & "</uuids>"
                 Next
                 retorno = "<ack>" & Soap.Esc(Timbrador.AcuseDe(Soap.Valor(operacion, "rfc"), Date.Now.ToString("yyyy-MM-ddTHH:mm:ss"), folios)) & "</ack>" &
                     "<text>Solicitud de cancelación procesada</text>" & uuids
             Case "getCFDiStatus"
                 Dim estado As String = Timbrador.Estado(Soap.Valor(operacion, "uuid"))
-                retorno = "<status>" & estado & "</status><statusCode>" & If(estado = "No Encontrado", "N - 602: Comprobante no encontrado.", "S - Comprobante obtenido satisfactoriamente.") & "</statusCode>" &
-                    "<cancelable>" & If(estado = "Vigente", "Cancelable sin aceptación", "No cancelable") & "</cancelable>" &
-                    "<cancelStatus>" & If(estado = "Cancelado", "Cancelado sin aceptación", "") & "</cancelStatus>"
+                retorno = "<status>" & estado & "</status><statusCode>" & Timbrador.CodigoEstatus(estado) & "</statusCode>" &
+                    "<cancelable>" & Timbrador.EsCancelable(estado) & "</cancelable><cancelStatus>" & Timbrador.EstatusCancelacion(estado) & "</cancelStatus>"
             Case Else
                 Return New Respuesta(Soap.Falla("Operación no disponible: " & operacion.LocalName)) With {.Estado = 500}
         End Select

@@ -14,10 +14,7 @@ Public Module Fenbevel
                 If registro Is Nothing Then
                     retorno = "<codigo>301</codigo><status>" & Soap.Esc(motivo) & "</status><timbre></timbre>"
                 Else
-                    Dim timbrado As New XmlDocument()
-                    timbrado.LoadXml(registro.Xml)
-                    retorno = "<codigo>200</codigo><status>Comprobante timbrado</status><timbre>" &
-                        Soap.Esc(timbrado.GetElementsByTagName("TimbreFiscalDigital", Timbrador.NsTfd)(0).OuterXml) & "</timbre>"
+                    retorno = "<codigo>200</codigo><status>Comprobante timbrado</status><timbre>" & Soap.Esc(Timbrador.Timbre(registro)) & "</timbre>"
                 End If
             Case "cancelacionAcuse"
                 Dim cer() As Byte = Convert.FromBase64String(Soap.Valor(operacion, "certificado"))

@@ -18,9 +18,7 @@ Public Module Galbetix
                 If registro Is Nothing Then
                     Return New Respuesta(Soap.Sobre11("<cfdi:Error xmlns:cfdi=""http://www.sat.gob.mx/cfd/3"" codigo=""301"" mensaje=""" & Soap.Esc(motivo) & """/>"))
                 End If
-                Dim timbrado As New XmlDocument()
-                timbrado.LoadXml(registro.Xml)
-                Return New Respuesta(Soap.Sobre11(timbrado.GetElementsByTagName("TimbreFiscalDigital", Timbrador.NsTfd)(0).OuterXml))
+                Return New Respuesta(Soap.Sobre11(Timbrador.Timbre(registro)))
             Case "http://cancelacfd.sat.gob.mx/ICancelaCFDBinding/CancelaCFD"
                 Dim solicitud As New XmlDocument()
                 solicitud.LoadXml(operacion.InnerXml)
@@ -33,9 +31,8 @@ Public Module Galbetix
                 Dim uuid As String = Regex.Match(operacion.InnerText, "id=([0-9A-Fa-f-]+)").Groups(1).Value
                 Dim estado As String = Timbrador.Estado(uuid)
                 Return New Respuesta(Soap.Sobre11("<ConsultaResponse xmlns=""http://tempuri.org/""><ConsultaResult xmlns:a=""http://schemas.datacontract.org/2004/07/Sat.Cfdi.Negocio.ConsultaCfdi.Servicio"">" &
-                    "<a:CodigoEstatus>" & If(estado = "No Encontrado", "N - 602: Comprobante no encontrado.", "S - Comprobante obtenido satisfactoriamente.") & "</a:CodigoEstatus>" &
-                    "<a:EsCancelable>" & If(estado = "Vigente", "Cancelable sin aceptación", "No cancelable") & "</a:EsCancelable>" &
-                    "<a:Estado>" & estado & "</a:Estado><a:EstatusCancelacion>" & If(estado = "Cancelado", "Cancelado sin aceptación", "") & "</a:EstatusCancelacion>" &
+                    "<a:CodigoEstatus>" & Timbrador.CodigoEstatus(estado) & "</a:CodigoEstatus><a:EsCancelable>" & Timbrador.EsCancelable(estado) & "</a:EsCancelable>" &
+                    "<a:Estado>" & estado & "</a:Estado><a:EstatusCancelacion>" & Timbrador.EstatusCancelacion(estado) & "</a:EstatusCancelacion>" &
                     "</ConsultaResult></ConsultaResponse>"))
             Case Else
                 Return New Respuesta(Soap.Falla("Operación no disponible: " & peticion.Accion)) With {.Estado = 500}

@@ -23,9 +23,9 @@ Public Module SynoNor
                 If registro Is Nothing OrElse registro.RfcEmisor <> Soap.Valor(operacion, "RFCEmisor") OrElse registro.RfcReceptor <> Soap.Valor(operacion, "RFCReceptor") OrElse Val(registro.Total) <> Val(Soap.Valor(operacion, "Total")) Then
                     Return Soap.Resultado(nombre, "<CodigoEstatus>N - 602: Comprobante no encontrado.</CodigoEstatus><EsCancelable /><Estado>No Encontrado</Estado><EstatusCancelacion />")
                 End If
-                Return Soap.Resultado(nombre, "<CodigoEstatus>S - Comprobante obtenido satisfactoriamente.</CodigoEstatus>" &
-                    "<EsCancelable>" & If(registro.Cancelado, "No cancelable", "Cancelable sin aceptación") & "</EsCancelable>" &
-                    "<Estado>" & Timbrador.Estado(registro.UUID) & "</Estado><EstatusCancelacion>" & If(registro.Cancelado, "Cancelado sin aceptación", "") & "</EstatusCancelacion>")
+                Dim estado As String = Timbrador.Estado(registro.UUID)
+                Return Soap.Resultado(nombre, "<CodigoEstatus>" & Timbrador.CodigoEstatus(estado) & "</CodigoEstatus><EsCancelable>" & Timbrador.EsCancelable(estado) & "</EsCancelable>" &
+                    "<Estado>" & estado & "</Estado><EstatusCancelacion>" & Timbrador.EstatusCancelacion(estado) & "</EstatusCancelacion>")
             Case "TestCancelaCFDIConsultaSAT", "CancelaCFDIConsultaSAT"
                 Return SolicitarCancelacion(operacion)
             Case Else
@@ -43,10 +43,9 @@ Public Module SynoNor
             Dim estado As String
             If Not pfxValido Then
                 estado = "CSDNoValidoPorSAT"
-            ElseIf registro IsNot Nothing AndAlso registro.RfcEmisor <> Soap.Valor(operacion, "RFCEmisor") Then
-                estado = "NoCorrespondeAlEmisor"
             Else
-                estado = {"Cancelado", "PreviamenteCancelado", "UUIDNoExiste"}(Array.IndexOf({Timbrador.CodigoCancelado, Timbrador.CodigoYaCancelado, Timbrador.CodigoNoEncontrado}, Timbrador.Cancelar(nodo.InnerText)))
+                estado = {"Cancelado", "PreviamenteCancelado", "NoCorrespondeAlEmisor", "UUIDNoExiste"}(Array.IndexOf({Timbrador.CodigoCancelado, Timbrador.CodigoYaCancelado, Timbrador.CodigoNoCorresponde, Timbrador.CodigoNoEncontrado},
+                    Timbrador.CancelarDelEmisor(nodo.InnerText, Soap.Valor(operacion, "RFCEmisor"))))
             End If
             If estado = "Cancelado" AndAlso acuse Is Nothing Then acuse = Timbrador.Acuse(registro)
             If estado <> "Cancelado" Then acuse = ""

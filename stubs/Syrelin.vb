@@ -20,9 +20,7 @@ Public Module Syrelin
                 Dim motivo As String = Nothing
                 Dim registro As Registro = Timbrador.Timbrar(datos, motivo)
                 If registro Is Nothing Then Return Soap.Resultado("GeneraTimbre", Rechazo("301", "El comprobante no pasó la verificación", motivo), NsTimbrado)
-                Dim timbrado As New XmlDocument()
-                timbrado.LoadXml(registro.Xml)
-                Return Soap.Resultado("GeneraTimbre", "<Timbre>" & Soap.Esc(timbrado.GetElementsByTagName("TimbreFiscalDigital", Timbrador.NsTfd)(0).OuterXml) & "</Timbre>", NsTimbrado)
+                Return Soap.Resultado("GeneraTimbre", "<Timbre>" & Soap.Esc(Timbrador.Timbre(registro)) & "</Timbre>", NsTimbrado)
             Case "CancelaCFDIs"
                 If Not autenticado Then Return New Respuesta(Soap.Falla("Usuario o contraseña no válidos")) With {.Estado = 500}
                 Dim solicitud As New XmlDocument()

@@ -105,6 +105,33 @@ Public Module Timbrador
         End Try
     End Function
 
+    ''' <summary>Cancels a UUID on behalf of an emitter: one stamped for another RFC gets 203.</summary>
+    Public Function CancelarDelEmisor(ByVal uuid As String, ByVal rfcEmisor As String) As Integer
+        Dim registro As Registro = Buscar(uuid)
+        If registro IsNot Nothing AndAlso registro.RfcEmisor <> rfcEmisor Then Return CodigoNoCorresponde
+        Return Cancelar(uuid)
+    End Function
+
+    ''' <summary>The tfd:TimbreFiscalDigital element of a stamped record, as text.</summary>
+    Public Function Timbre(ByVal registro As Registro) As String
+        Dim documento As New XmlDocument()
+        documento.LoadXml(registro.Xml)
+        Return documento.GetElementsByTagName("TimbreFiscalDigital", NsTfd)(0).OuterXml
+    End Function
+
+    ''' <summary>The SAT status query's texts for an Estado: its code, whether it is cancellable, and its cancellation status.</summary>
+    Public Function CodigoEstatus(ByVal estado As String) As String
+        Return If(estado = "No Encontrado", "N - 602: Comprobante no encontrado.", "S - Comprobante obtenido satisfactoriamente.")
+    End Function
+
+    Public Function EsCancelable(ByVal estado As String) As String
+        Return If(estado = "Vigente", "Cancelable sin aceptación", "No cancelable")
+    End Function
+
+    Public Function EstatusCancelacion(ByVal estado As String) As String
+        Return If(estado = "Cancelado", "Cancelado sin aceptación", "")
+    End Function
+
     Public Function Buscar(ByVal uuid As String) As Registro
         Dim registro As Registro = Nothing
         SyncLock registros
