@@ -370,6 +370,7 @@ Public Class inicio
 
                 If Not File.Exists(dRuta & Archivo_01) Then
                     WriteToErrorLog("1040", "Ocurrió un problema al firmar el CFDi! (XML-Signature para cancelación)", "", 1)
+                    Continue For
                 End If
 
                 respCFDI = New XmlDocument

@@ -1,4 +1,5 @@
-' Part 014: stamp, status, cancel, a cancellation request over a NOLOG batch and a missing file,
+' Part 014: stamp, status, cancel, a cancellation request over a NOLOG batch, a cancel list past
+' an entry that can't be signed and a missing file,
 ' through inicio.Main.
 Imports System.IO
 Imports Xunit
@@ -54,6 +55,20 @@ Public Class GalbetixTests
         Assert.Contains("Motivo=""01"" FolioSustitucion=""" & uuid & """", Leer(carpeta, "Recibos/dos_firma.xml"))
         Assert.Equal("Cancelado", StandIn.Timbrador.Estado(sustituido))
         Assert.False(File.Exists(Path.Combine(carpeta, "Errores", "errlog07.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub UnaListaDeCancelacionSigueTrasUnaEntradaSinTimbre()
+        Dim carpeta As String = Preparada()
+        Dim primero As String = Timbrado(carpeta, "Recibos/uno.xml")
+        Copiar(carpeta, "cfdi1.xml", "Recibos/medio.xml")
+        Dim ultimo As String = Timbrado(carpeta, "Recibos/tres.xml")
+        File.WriteAllText(Path.Combine(carpeta, "timbradocfdi08.ini"), "[RECIBOS]" & vbCrLf & "uno.xml" & vbCrLf & "medio.xml" & vbCrLf & "tres.xml" & vbCrLf)
+        Correr(carpeta, "timbradocfdi08.ini", "C")
+        Assert.StartsWith("201 ", Leer(carpeta, "Recibos/uno.xml.out"))
+        Assert.StartsWith("201 ", Leer(carpeta, "Recibos/tres.xml.out"))
+        Assert.Equal("Cancelado", StandIn.Timbrador.Estado(primero))
+        Assert.Equal("Cancelado", StandIn.Timbrador.Estado(ultimo))
     End Sub
 
     <Fact>
