@@ -26,7 +26,7 @@ Public Module CaldaLio
                 Case "CancelCFDi", "CancelRetention"
                     respuesta = Cancelar(operacion)
                 Case Else
-                    Return New Respuesta(Soap.Falla("Operación no disponible: " & operacion.LocalName)) With {.Estado = 500}
+                    Return Soap.NoDisponible(operacion.LocalName)
             End Select
         End If
         Return New Respuesta(Soap.Sobre11("<ns2:" & operacion.LocalName & "Response xmlns:ns2=""" & Ns & """><" & elemento & ">" &

@@ -25,14 +25,14 @@ Public Module Edicom
                     folios &= Timbrador.Folio(uuid.InnerText, Timbrador.CancelarDelEmisor(uuid.InnerText, Soap.Valor(operacion, "rfc")))
                     uuids &= "<uuids>" & Soap.Esc(uuid.InnerText) & "</uuids>"
                 Next
-                retorno = "<ack>" & Soap.Esc(Timbrador.AcuseDe(Soap.Valor(operacion, "rfc"), Date.Now.ToString("yyyy-MM-ddTHH:mm:ss"), folios)) & "</ack>" &
+                retorno = "<ack>" & Soap.Esc(Timbrador.AcuseDe(Soap.Valor(operacion, "rfc"), Timbrador.Ahora(), folios)) & "</ack>" &
                     "<text>Solicitud de cancelación procesada</text>" & uuids
             Case "getCFDiStatus"
                 Dim estado As String = Timbrador.Estado(Soap.Valor(operacion, "uuid"))
                 retorno = "<status>" & estado & "</status><statusCode>" & Timbrador.CodigoEstatus(estado) & "</statusCode>" &
                     "<cancelable>" & Timbrador.EsCancelable(estado) & "</cancelable><cancelStatus>" & Timbrador.EstatusCancelacion(estado) & "</cancelStatus>"
             Case Else
-                Return New Respuesta(Soap.Falla("Operación no disponible: " & operacion.LocalName)) With {.Estado = 500}
+                Return Soap.NoDisponible(operacion.LocalName)
         End Select
         Return New Respuesta(Soap.Sobre11("<" & operacion.LocalName & "Response xmlns=""" & Ns & """><" & operacion.LocalName & "Return>" & retorno &
             "</" & operacion.LocalName & "Return></" & operacion.LocalName & "Response>"))

@@ -22,11 +22,12 @@ Public Module Fenbevel
                 Dim rfc As String = ""
                 For Each uuid As XmlNode In operacion.GetElementsByTagName("uuid")
                     folios &= Timbrador.Folio(uuid.InnerText, Timbrador.CancelarConCertificado(uuid.InnerText, cer))
-                    If Timbrador.Buscar(uuid.InnerText) IsNot Nothing Then rfc = Timbrador.Buscar(uuid.InnerText).RfcEmisor
+                    Dim registro As Registro = Timbrador.Buscar(uuid.InnerText)
+                    If registro IsNot Nothing Then rfc = registro.RfcEmisor
                 Next
-                retorno = Soap.Esc(Timbrador.AcuseDe(rfc, Date.Now.ToString("yyyy-MM-ddTHH:mm:ss"), folios))
+                retorno = Soap.Esc(Timbrador.AcuseDe(rfc, Timbrador.Ahora(), folios))
             Case Else
-                Return New Respuesta(Soap.Falla("Operación no disponible: " & operacion.LocalName)) With {.Estado = 500}
+                Return Soap.NoDisponible(operacion.LocalName)
         End Select
         Return New Respuesta(Soap.Sobre11("<ns2:" & operacion.LocalName & "Response xmlns:ns2=""http://fenbevel.com""><return>" & retorno &
             "</return></ns2:" & operacion.LocalName & "Response>"))

@@ -25,8 +25,8 @@ Public Module Galbetix
                 Dim uuid As String = Nothing
                 Dim codigo As Integer = Timbrador.CancelarSolicitud(solicitud, uuid)
                 Return New Respuesta(Soap.Sobre11("<CancelaCFDResponse xmlns=""http://cancelacfd.sat.gob.mx""><CancelaCFDResult Fecha=""" &
-                    Date.Now.ToString("yyyy-MM-ddTHH:mm:ss") & """ RfcEmisor=""" & Soap.Esc(solicitud.DocumentElement.GetAttribute("RfcEmisor")) & """>" &
-                    "<Folios><UUID>" & Soap.Esc(uuid) & "</UUID><EstatusUUID>" & codigo & "</EstatusUUID></Folios></CancelaCFDResult></CancelaCFDResponse>"))
+                    Timbrador.Ahora() & """ RfcEmisor=""" & Soap.Esc(solicitud.DocumentElement.GetAttribute("RfcEmisor")) & """>" &
+                    Timbrador.Folio(uuid, codigo) & "</CancelaCFDResult></CancelaCFDResponse>"))
             Case "http://tempuri.org/IConsultaCFDIService/Consulta"
                 Dim uuid As String = Regex.Match(operacion.InnerText, "id=([0-9A-Fa-f-]+)").Groups(1).Value
                 Dim estado As String = Timbrador.Estado(uuid)
@@ -35,7 +35,7 @@ Public Module Galbetix
                     "<a:Estado>" & estado & "</a:Estado><a:EstatusCancelacion>" & Timbrador.EstatusCancelacion(estado) & "</a:EstatusCancelacion>" &
                     "</ConsultaResult></ConsultaResponse>"))
             Case Else
-                Return New Respuesta(Soap.Falla("Operación no disponible: " & peticion.Accion)) With {.Estado = 500}
+                Return Soap.NoDisponible(peticion.Accion)
         End Select
     End Function
 End Module

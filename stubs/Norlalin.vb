@@ -26,7 +26,7 @@ Public Module Norlalin
                     "<CodigoError>" & If(codigo = Timbrador.CodigoCancelado, "", codigo.ToString()) & "</CodigoError><ErrorCancelacion>" & mensajes(codigo) & "</ErrorCancelacion>" &
                     "<CancelacionCorrecta>" & (codigo = Timbrador.CodigoCancelado).ToString().ToLower() & "</CancelacionCorrecta>")
             Case Else
-                Return New Respuesta(Soap.Falla("Operación no disponible: " & operacion.LocalName)) With {.Estado = 500}
+                Return Soap.NoDisponible(operacion.LocalName)
         End Select
     End Function
 End Module

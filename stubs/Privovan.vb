@@ -19,7 +19,7 @@ Public Module Privovan
                 Dim uuid As String = Nothing
                 Dim codigo As Integer = Timbrador.CancelarSolicitud(solicitud, uuid)
                 resultado = If(codigo = Timbrador.CodigoSinFirma, "Error 302: la solicitud de cancelación no está firmada",
-                    Timbrador.AcuseDe(solicitud.DocumentElement.GetAttribute("RfcEmisor"), Date.Now.ToString("yyyy-MM-ddTHH:mm:ss"), Timbrador.Folio(uuid, codigo)))
+                    Timbrador.AcuseDe(solicitud.DocumentElement.GetAttribute("RfcEmisor"), Timbrador.Ahora(), Timbrador.Folio(uuid, codigo)))
             Case "ConsultaCancelacionCFDIUsr"
                 resultado = "<ConsultaCancelacion CodEstatus=""0"" Mensaje=""Consulta realizada"">"
                 For Each nodo As XmlNode In operacion.GetElementsByTagName("string", "http://tempuri.org/")
@@ -29,7 +29,7 @@ Public Module Privovan
                 Next
                 resultado &= "</ConsultaCancelacion>"
             Case Else
-                Return New Respuesta(Soap.Falla("Operación no disponible: " & operacion.LocalName)) With {.Estado = 500}
+                Return Soap.NoDisponible(operacion.LocalName)
         End Select
         Return Soap.Resultado(operacion.LocalName, Soap.Esc(resultado))
     End Function

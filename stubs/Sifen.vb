@@ -23,7 +23,7 @@ Public Module Sifen
                 Case "rEnviDe"
                     Dim de As XmlElement = CType(operacion.GetElementsByTagName("DE", Ns).Item(0), XmlElement)
                     Dim codigo As String = Recibir(de, operacion)
-                    cuerpo = "<rRetEnviDe><rProtDe><Id>" & If(de Is Nothing, "", de.GetAttribute("Id")) & "</Id><dFecProc>" & Ahora() & "</dFecProc>" &
+                    cuerpo = "<rRetEnviDe><rProtDe><Id>" & If(de Is Nothing, "", de.GetAttribute("Id")) & "</Id><dFecProc>" & Timbrador.Ahora() & "</dFecProc>" &
                         "<dEstRes>" & If(codigo = "0260", "Aprobado", "Rechazado") & "</dEstRes>" & Resultado(codigo) & "</rProtDe></rRetEnviDe>"
                 Case "rEnvioLote"
                     Dim cdcs As New List(Of String)
@@ -38,24 +38,24 @@ Public Module Sifen
                     End Using
                     ultimoLote += 1
                     Lotes(ultimoLote.ToString()) = cdcs
-                    cuerpo = "<rResEnviLoteDe><dFecProc>" & Ahora() & "</dFecProc><dCodRes>0300</dCodRes><dMsgRes>Lote recibido con éxito</dMsgRes>" &
+                    cuerpo = "<rResEnviLoteDe><dFecProc>" & Timbrador.Ahora() & "</dFecProc><dCodRes>0300</dCodRes><dMsgRes>Lote recibido con éxito</dMsgRes>" &
                         "<dProtConsLote>" & ultimoLote & "</dProtConsLote><dTpoProces>1</dTpoProces></rResEnviLoteDe>"
                 Case "rEnviConsLoteDe"
                     Dim cdcs As List(Of String) = Nothing
                     If Not Lotes.TryGetValue(Soap.Valor(operacion, "dProtConsLote").Trim(), cdcs) Then
-                        cuerpo = "<rResEnviConsLoteDe><dFecProc>" & Ahora() & "</dFecProc><dCodResLot>0360</dCodResLot><dMsgResLot>Número de lote inexistente</dMsgResLot>" &
+                        cuerpo = "<rResEnviConsLoteDe><dFecProc>" & Timbrador.Ahora() & "</dFecProc><dCodResLot>0360</dCodResLot><dMsgResLot>Número de lote inexistente</dMsgResLot>" &
                             "<dCodRes>0360</dCodRes><dMsgRes>Número de lote inexistente</dMsgRes></rResEnviConsLoteDe>"
                     Else
-                        cuerpo = "<rResEnviConsLoteDe><dFecProc>" & Ahora() & "</dFecProc><dCodResLot>0362</dCodResLot><dMsgResLot>Procesamiento de lote concluido</dMsgResLot>"
+                        cuerpo = "<rResEnviConsLoteDe><dFecProc>" & Timbrador.Ahora() & "</dFecProc><dCodResLot>0362</dCodResLot><dMsgResLot>Procesamiento de lote concluido</dMsgResLot>"
                         For Each cdc As String In cdcs
                             cuerpo &= "<gResProcLote><id>" & cdc & "</id><dEstRes>Aprobado</dEstRes>" & Resultado("0260") & "</gResProcLote>"
                         Next
                         cuerpo &= "</rResEnviConsLoteDe>"
                     End If
                 Case "rEnviEventoDe"
-                    cuerpo = "<rRetEnviEventoDe><dFecProc>" & Ahora() & "</dFecProc>" & Evento(operacion) & "</rRetEnviEventoDe>"
+                    cuerpo = "<rRetEnviEventoDe><dFecProc>" & Timbrador.Ahora() & "</dFecProc>" & Evento(operacion) & "</rRetEnviEventoDe>"
                 Case Else
-                    Return New Respuesta(Soap.Falla("Operación no disponible: " & operacion.LocalName)) With {.Estado = 500}
+                    Return Soap.NoDisponible(operacion.LocalName)
             End Select
         End SyncLock
         Return New Respuesta("<?xml version=""1.0"" encoding=""UTF-8""?><env:Envelope xmlns:env=""http://www.w3.org/2003/05/soap-envelope""><env:Header/><env:Body>" &
@@ -103,9 +103,5 @@ Public Module Sifen
             {"0260", "Autorización del DE satisfactoria"}, {"0160", "XML mal formado o sin firma"}, {"1001", "CDC duplicado"},
             {"0141", "Evento sin firma"}, {"4003", "CDC inexistente"}, {"4004", "CDC ya cancelado"}, {"0600", "Evento registrado correctamente"}}
         Return "<gResProc><dCodRes>" & codigo & "</dCodRes><dMsgRes>" & mensajes(codigo) & "</dMsgRes></gResProc>"
-    End Function
-
-    Private Function Ahora() As String
-        Return Date.Now.ToString("yyyy-MM-ddTHH:mm:ss")
     End Function
 End Module

@@ -41,6 +41,11 @@ Public Module Soap
             "</" & operacion & "Result></" & operacion & "Response>"))
     End Function
 
+    ''' <summary>The 500 fault for an operation the part does not serve.</summary>
+    Public Function NoDisponible(ByVal operacion As String) As Respuesta
+        Return New Respuesta(Falla("Operación no disponible: " & operacion)) With {.Estado = 500}
+    End Function
+
     Public Function Falla(ByVal mensaje As String) As String
         Return Sobre11("<soap:Fault><faultcode>soap:Server</faultcode><faultstring>" & Esc(mensaje) & "</faultstring></soap:Fault>")
     End Function

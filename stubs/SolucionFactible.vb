@@ -9,7 +9,7 @@ Public Module SolucionFactible
 
     Public Function Atender(ByVal peticion As Peticion) As Respuesta
         Dim operacion As XmlElement = Soap.Operacion(peticion.Documento)
-        If peticion.Accion <> "urn:cancelar" Then Return New Respuesta(Soap.Falla("Operación no disponible: " & peticion.Accion)) With {.Estado = 500}
+        If peticion.Accion <> "urn:cancelar" Then Return Soap.NoDisponible(peticion.Accion)
         Dim retorno As String
         If String.IsNullOrEmpty(Soap.Valor(operacion, "usuario")) OrElse String.IsNullOrEmpty(Soap.Valor(operacion, "password")) Then
             retorno = "<mensaje xmlns=""" & NsXsd & """>Usuario o contraseña no válidos</mensaje><status xmlns=""" & NsXsd & """>601</status>"

@@ -29,7 +29,7 @@ Public Module SynoNor
             Case "TestCancelaCFDIConsultaSAT", "CancelaCFDIConsultaSAT"
                 Return SolicitarCancelacion(operacion)
             Case Else
-                Return New Respuesta(Soap.Falla("Operación no disponible: " & nombre)) With {.Estado = 500}
+                Return Soap.NoDisponible(nombre)
         End Select
     End Function
 
@@ -72,7 +72,7 @@ Public Module SynoNor
         Dim registro As Registro = Timbrador.Buscar(uuid)
         Return Soap.Resultado(operacion.LocalName, "<AcuseXML>" & If(registro IsNot Nothing AndAlso registro.Cancelado, Soap.Esc(Timbrador.Acuse(registro)), "") & "</AcuseXML>" &
             "<Folios><FolioCancelacion><UUID>" & Soap.Esc(uuid) & "</UUID><Estado>" & Timbrador.Estado(uuid) & "</Estado>" &
-            "<EstatusCancelacion>" & If(registro IsNot Nothing AndAlso registro.Cancelado, "Cancelado sin aceptación", "") & "</EstatusCancelacion>" &
+            "<EstatusCancelacion>" & Timbrador.EstatusCancelacion(Timbrador.Estado(uuid)) & "</EstatusCancelacion>" &
             "<CodigoEstatus>" & Soap.Esc(codigo) & "</CodigoEstatus><EstatusUUID>" & estatusUUID & "</EstatusUUID></FolioCancelacion></Folios>")
     End Function
 End Module

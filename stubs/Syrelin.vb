@@ -29,9 +29,9 @@ Public Module Syrelin
                 For Each uuid As XmlNode In solicitud.GetElementsByTagName("UUID", "*")
                     folios &= Timbrador.Folio(uuid.InnerText, Timbrador.Cancelar(uuid.InnerText))
                 Next
-                Return Soap.Resultado("CancelaCFDIs", Soap.Esc(Timbrador.AcuseDe(solicitud.DocumentElement.GetAttribute("RfcEmisor"), Date.Now.ToString("yyyy-MM-ddTHH:mm:ss"), folios)), NsCancela)
+                Return Soap.Resultado("CancelaCFDIs", Soap.Esc(Timbrador.AcuseDe(solicitud.DocumentElement.GetAttribute("RfcEmisor"), Timbrador.Ahora(), folios)), NsCancela)
             Case Else
-                Return New Respuesta(Soap.Falla("Operación no disponible: " & operacion.LocalName)) With {.Estado = 500}
+                Return Soap.NoDisponible(operacion.LocalName)
         End Select
     End Function
 

@@ -61,7 +61,7 @@ Public Module Timbrador
         Dim tfd As XmlElement = documento.CreateElement("tfd", "TimbreFiscalDigital", NsTfd)
         tfd.SetAttribute("Version", "1.1")
         tfd.SetAttribute("UUID", registro.UUID)
-        tfd.SetAttribute("FechaTimbrado", Date.Now.ToString("yyyy-MM-ddTHH:mm:ss"))
+        tfd.SetAttribute("FechaTimbrado", Ahora())
         tfd.SetAttribute("SelloCFD", Atributo(raiz, "Sello", "sello"))
         tfd.SetAttribute("NoCertificadoSAT", "00001000000000000000")
         complemento.AppendChild(tfd)
@@ -79,7 +79,7 @@ Public Module Timbrador
         SyncLock registro
             If registro.Cancelado Then Return CodigoYaCancelado
             registro.Cancelado = True
-            registro.FechaCancelacion = Date.Now.ToString("yyyy-MM-ddTHH:mm:ss")
+            registro.FechaCancelacion = Ahora()
         End SyncLock
         Return CodigoCancelado
     End Function
@@ -138,6 +138,11 @@ Public Module Timbrador
             registros.TryGetValue(If(uuid, "").Trim(), registro)
         End SyncLock
         Return registro
+    End Function
+
+    ''' <summary>The current time as the SAT writes it in stamps and acuses.</summary>
+    Public Function Ahora() As String
+        Return Date.Now.ToString("yyyy-MM-ddTHH:mm:ss")
     End Function
 
     ''' <summary>Vigente, Cancelado or No Encontrado.</summary>
