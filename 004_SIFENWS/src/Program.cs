@@ -111,8 +111,9 @@ namespace SIFENWS
                             // The archive sits beside the folder, e.g. "C:\\in\\" + "lot1" gives
                             // "C:\\in\\lot1.zip". CreateFromDirectory throws if that file already
                             // exists.
-                            ZipFile.CreateFromDirectory(strPath + strDir, strPath + strDir + ".zip");
-                            string strZipBase64 = Convert.ToBase64String(File.ReadAllBytes(strPath + strDir + ".zip"));
+                            string strZip = (strPath + strDir).TrimEnd('\\', '/') + ".zip";
+                            ZipFile.CreateFromDirectory(strPath + strDir, strZip);
+                            string strZipBase64 = Convert.ToBase64String(File.ReadAllBytes(strZip));
                             Logger.Info("Enviando documento ZIP ao SIFEN");
                             docResp = clsSifen.SendDoc(strEntorno, docXML, certificado, strWsdlPath, "zipsend", strZipBase64, "", strPassFirma, strPath, "");
                             Logger.Info("Retorno do envio ZIP recebido");

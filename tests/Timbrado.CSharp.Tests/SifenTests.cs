@@ -76,6 +76,17 @@ namespace Timbrado.CSharp.Tests
         }
 
         [Fact]
+        public void UnLoteConSeparadorFinalSeComprimeJuntoALaCarpeta()
+        {
+            string carpeta = Preparada();
+            string uno = DE(carpeta, "lote/uno.xml");
+            Correr(carpeta, "uno.xml", "T", "x", "A", "lote/");
+            Correr(carpeta, "envio.xml", "T", "x", "ZIP", "lote/");
+            Assert.Contains("<dCodRes>0300</dCodRes>", Leer(carpeta, "envio.xml.out"));
+            Assert.True(Recibido(uno));
+        }
+
+        [Fact]
         public void CancelaUnCDCRecibidoYRechazaUnoDesconocido()
         {
             string carpeta = Preparada();
