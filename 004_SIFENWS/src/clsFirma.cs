@@ -22,8 +22,7 @@ namespace SIFENWS
 
         /// <summary>
         /// Stamps dFecFirma, then signs the DE element whose Id is referenced. On any failure the
-        /// exception is only logged and the document comes back unsigned or partly changed, so
-        /// callers cannot tell success from the return value.
+        /// exception is logged and rethrown to the caller.
         /// </summary>
         public static XmlDocument FirmaXml(XmlDocument xmlDoc, X509Certificate2 cert, string cDateCustom)
         {
@@ -127,6 +126,7 @@ namespace SIFENWS
             {
                 Logger.Info("Falha ao realizar a assinatura no método FirmaXml: " + ex.Message);
                 Console.WriteLine("No fue posible realizar la firma.", ex.Message);                
+                throw;
             }
             Logger.Info("Método FirmaXml finalizado.");
             return xmlDoc;
@@ -134,8 +134,8 @@ namespace SIFENWS
 
         /// <summary>
         /// Same signing as FirmaXml, but for an event: it references the rEve Id and does not touch
-        /// dFecFirma, which the caller already wrote. Failures are logged and the document is
-        /// returned unsigned.
+        /// dFecFirma, which the caller already wrote. Failures are logged and rethrown to the
+        /// caller.
         /// </summary>
         public static XmlDocument FirmaCanc(XmlDocument xmlDoc, X509Certificate2 cert)
         {
@@ -202,6 +202,7 @@ namespace SIFENWS
             {
                 Logger.Info("Falha ao realizar a assinatura no método FirmaCanc: " + ex.Message);
                 Console.WriteLine("No fue posible realizar la firma.", ex.Message);
+                throw;
             }
             Logger.Info("Método FirmaCanc finalizado.");
             return xmlDoc;

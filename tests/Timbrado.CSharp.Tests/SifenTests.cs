@@ -60,6 +60,16 @@ namespace Timbrado.CSharp.Tests
         }
 
         [Fact]
+        public void SinClavePrivadaNoFirmaNiReescribeElDE()
+        {
+            string carpeta = Preparada();
+            Copiar(carpeta, "csd.cer");
+            DE(carpeta, "de.xml");
+            Assert.NotEqual(0, Ejecutar(carpeta, Exe, carpeta + "/", "de.xml", "csd.cer", "12345678a", "T", "1", "0001", "CSC00000000000000000000000000000", "T", "x", "A"));
+            Assert.DoesNotContain("<dCarQR>", Leer(carpeta, "de.xml"));
+        }
+
+        [Fact]
         public void EnviaUnLoteYLoConsulta()
         {
             string carpeta = Preparada();
