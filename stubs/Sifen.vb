@@ -1,7 +1,7 @@
 ' Stand-in provider, part 004: SIFEN's four services (sync receive, lot query, events, batch
 ' receive), SOAP 1.2 bodies in namespace http://ekuatia.set.gov.py/sifen/xsd, answered with
-' Content-Type application/soap+xml. It keeps each DE by its Id (CDC), each lot by the number it
-' hands out, and marks a cancelled CDC; replies carry dCodRes/dMsgRes.
+' Content-Type application/soap+xml; charset=utf-8. It keeps each DE by its Id (CDC), each lot by
+' the number it hands out, and marks a cancelled CDC; replies carry dCodRes/dMsgRes.
 Imports System.IO
 Imports System.IO.Compression
 Imports System.Xml
@@ -59,7 +59,7 @@ Public Module Sifen
             End Select
         End SyncLock
         Return New Respuesta("<?xml version=""1.0"" encoding=""UTF-8""?><env:Envelope xmlns:env=""http://www.w3.org/2003/05/soap-envelope""><env:Header/><env:Body>" &
-            cuerpo.Insert(cuerpo.IndexOf(">"), " xmlns=""" & Ns & """") & "</env:Body></env:Envelope>") With {.TipoContenido = "application/soap+xml"}
+            cuerpo.Insert(cuerpo.IndexOf(">"), " xmlns=""" & Ns & """") & "</env:Body></env:Envelope>") With {.TipoContenido = "application/soap+xml; charset=utf-8"}
     End Function
 
     ''' <summary>Keeps a signed DE by its CDC: 0260 approved, 0160 without signature, 1001 repeated.</summary>

@@ -324,9 +324,9 @@ namespace SIFENWS
             try
             {
                 IRestResponse response = client.Execute(request);
-                // Only an exact "application/soap+xml" content type is parsed as a reply. A type
-                // with parameters, such as a charset, falls into the error branch.
-                if (response.ContentType == "application/soap+xml")
+                // Only an "application/soap+xml" content type is parsed as a reply. Parameters,
+                // such as a charset, are ignored when comparing the type.
+                if ((response.ContentType ?? "").Split(';')[0].Trim() == "application/soap+xml")
                 {
                     Logger.Info("application/soap+xml + xmlResp.LoadXml");
                     xmlResp.LoadXml(response.Content);
