@@ -63,9 +63,9 @@ namespace Timbrado.CSharp.Tests
         public void SinClavePrivadaNoFirmaNiReescribeElDE()
         {
             string carpeta = Preparada();
-            Copiar(carpeta, "csd.cer");
+            Copiar(carpeta, "csd.cer", "csd.pfx");
             DE(carpeta, "de.xml");
-            Assert.NotEqual(0, Ejecutar(carpeta, Exe, carpeta + "/", "de.xml", "csd.cer", "12345678a", "T", "1", "0001", "CSC00000000000000000000000000000", "T", "x", "A"));
+            Assert.NotEqual(0, Correr(carpeta, "de.xml", "T", "x", "A"));
             Assert.DoesNotContain("<dCarQR>", Leer(carpeta, "de.xml"));
         }
 
