@@ -100,8 +100,12 @@ Public Class inicio
         End If
 
         ' Keeps the first 12 and last 4 characters, so any name like timbradocfdi<id>.ini is
-        ' treated as a list file. Names shorter than 12 characters throw here.
-        sNomArmado = Archivo.Substring(0, 12) + Archivo.Substring(Archivo.Length - 4, 4)
+        ' treated as a list file. Names shorter than 12 characters are taken as a single file.
+        If Archivo.Length >= 12 Then
+            sNomArmado = Archivo.Substring(0, 12) + Archivo.Substring(Archivo.Length - 4, 4)
+        Else
+            sNomArmado = Archivo
+        End If
         If sNomArmado.ToLower = iniFilePath Then
             identificador = GetIdentificador(Archivo)
             Call LeeArchivo(Archivo, Archivos)
@@ -125,11 +129,16 @@ Public Class inicio
                 WriteToErrorLog("0000", "No existe el archivo " + sRutaArmado + Archivo + " " + Opcion + " " + Date.Now.ToString(), "", 1)
             Else
                 comprobante = New XmlDocument
-                ' Load and the Emisor lookup are outside the Try, so a file that is not
-                ' well-formed XML or lacks cfdi:Emisor with Rfc ends the whole batch.
+                ' A file that is not well-formed XML or lacks cfdi:Emisor with Rfc is logged
+                ' and skipped, and the batch goes on.
                 ' GetElementsByTagName matches the prefixed name, so the cfdi prefix is required.
-                comprobante.Load(sRutaArmado + Archivo)
-                confiabilidad = comprobante.GetElementsByTagName("cfdi:Emisor").Item(0).SelectSingleNode("@Rfc").InnerText
+                Try
+                    comprobante.Load(sRutaArmado + Archivo)
+                    confiabilidad = comprobante.GetElementsByTagName("cfdi:Emisor").Item(0).SelectSingleNode("@Rfc").InnerText
+                Catch ex As Exception
+                    WriteToErrorLog("0000", "Error al leer " + sRutaArmado + Archivo + ": " + ex.Message, "", 1)
+                    Continue For
+                End Try
                 If Opcion = "T" Then
                     WriteToErrorLog("0010", "Obtiene TFD " + Archivo + " " + Date.Now.ToString(), "", 1)
                     WriteToErrorLog("0020", "Accede al WS de timbrado " + Flag, "", 2)
