@@ -161,7 +161,12 @@ Public Class inicio
             Else
                 WriteToErrorLog("0030", "Valida xml", "", 2)
                 xmlDocComprob = New System.Xml.XmlDocument
-                xmlDocComprob.Load(rutaArchivo + Archivo)
+                Try
+                    xmlDocComprob.Load(rutaArchivo + Archivo)
+                Catch ex As XmlException
+                    WriteToErrorLog("0060", "El xml no es válido: " + ex.Message, "", 1)
+                    Continue For
+                End Try
                 xNodeList = xmlDocComprob.GetElementsByTagName("cfdi:Comprobante")
                 If xNodeList.Count = 0 Then
                     WriteToErrorLog("0040", "El xml no es un CFDi", "", 1)
@@ -169,11 +174,12 @@ Public Class inicio
                 End If
                 WriteToErrorLog("0050", "Lee versión del xml", "", 2)
                 ' Falls back to a lowercase version attribute.
-                cVersion = xNodeList.Item(0).SelectSingleNode("@Version").InnerText
+                cVersion = ""
+                If xNodeList.Item(0).SelectSingleNode("@Version") IsNot Nothing Then cVersion = xNodeList.Item(0).SelectSingleNode("@Version").InnerText
 
-                If cVersion Is String.Empty Then
-                    cVersion = xNodeList.Item(0).SelectSingleNode("@version").InnerText
-                    If cVersion Is String.Empty Then
+                If cVersion = String.Empty Then
+                    If xNodeList.Item(0).SelectSingleNode("@version") IsNot Nothing Then cVersion = xNodeList.Item(0).SelectSingleNode("@version").InnerText
+                    If cVersion = String.Empty Then
                         WriteToErrorLog("0060", "El xml no es válido", "", 1)
                         Continue For
                     End If
@@ -181,7 +187,7 @@ Public Class inicio
                 ' The issuer RFC is read only from the first file that reaches this point.
                 If RFC_Emisor Is String.Empty Then
                     WriteToErrorLog("0070", "Lee RFC del xml", "", 2)
-                    RFC_Emisor = xmlDocComprob.GetElementsByTagName("cfdi:Emisor").Item(0).SelectSingleNode("@Rfc").InnerText
+                    RFC_Emisor = CType(xmlDocComprob.GetElementsByTagName("cfdi:Emisor").Item(0), XmlElement).GetAttribute("Rfc")
                 End If
                 If Opcion = "T" Then
                     ' Only stamping requires version 3.3 or later; cancelling skips this check.
