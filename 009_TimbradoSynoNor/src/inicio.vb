@@ -72,6 +72,8 @@ Public Class inicio
         Dim abPrivateKey() As Byte = {}
         Call DeleteLogs()
         Call WriteToErrorLog("LOG", "", , nErrLog)
+        ambiente = UCase(ambiente)
+        Opcion = UCase(Opcion)
         ' ambiente must be one letter from the list: T selects the test services, P production.
         If Len(ambiente) > 1 Or InStr(1, "T,P", ambiente, CompareMethod.Text) = 0 Then
             Call WriteToErrorLog("0010", "Tipo de ambiente no es válido", , 1)
@@ -133,12 +135,12 @@ Public Class inicio
         ' The key is needed only for C and S. It is read once here and the same bytes are sent for
         ' every file in the batch. For T and E it stays an empty array.
         If InStr(1, "C,S", Opcion, CompareMethod.Text) > 0 Then
-            If Not File.Exists(llavePrivada) Then
+            If Not File.Exists(Path.Combine(Application.StartupPath, llavePrivada)) Then
                 Call WriteToErrorLog("0030", "No existe archivo de llave privada " & llavePrivada, , 1)
                 Return
             Else
                 Call WriteToErrorLog("0040", "Lectura de certificados", , 2)
-                abPrivateKey = System.IO.File.ReadAllBytes(Application.StartupPath & "\" & llavePrivada)
+                abPrivateKey = System.IO.File.ReadAllBytes(Path.Combine(Application.StartupPath, llavePrivada))
             End If
         End If
 
@@ -162,11 +164,15 @@ Public Class inicio
             ' related UUID is "ABC". Repeated spaces produce empty fields.
             If Opcion = "S" Then
                 iPosAr = Archivo.ToUpper.IndexOf(".XML")
-                cArchivo = Archivo.Substring(0, iPosAr + 4)
-                If Archivo.Length > iPosAr + 5 Then
-                    asParamSolCan = Archivo.Substring(iPosAr + 5).Split(" ")
-                    cClvMotivo = asParamSolCan(0)
-                    If asParamSolCan.Length > 1 Then cUUIDRel = asParamSolCan(1)
+                If iPosAr < 0 Then
+                    cArchivo = Archivo
+                Else
+                    cArchivo = Archivo.Substring(0, iPosAr + 4)
+                    If Archivo.Length > iPosAr + 5 Then
+                        asParamSolCan = Archivo.Substring(iPosAr + 5).Split(" ")
+                        cClvMotivo = asParamSolCan(0)
+                        If asParamSolCan.Length > 1 Then cUUIDRel = asParamSolCan(1)
+                    End If
                 End If
             Else
                 cArchivo = Archivo
@@ -188,11 +194,12 @@ Public Class inicio
                 Parrafos = xmlDoc.GetElementsByTagName("cfdi:Comprobante")
                 If Parrafos.Count = 0 Then
                     Call WriteToErrorLog("0130", "El xml no es un CFDi", , 1)
-                ElseIf Parrafos(0).SelectSingleNode("@Version").InnerText Is String.Empty AndAlso Parrafos(0).SelectSingleNode("@version").InnerText Is String.Empty Then
+                ElseIf CType(Parrafos(0), XmlElement).GetAttribute("Version") = String.Empty AndAlso CType(Parrafos(0), XmlElement).GetAttribute("version") = String.Empty Then
                     Call WriteToErrorLog("0140", "El xml no es válido", , 1)
                 Else
                     Call WriteToErrorLog("0150", "Lee archivo xml", , 2)
-                    totalCom = Parrafos(0).SelectSingleNode("@Total").InnerText
+                    totalCom = CType(Parrafos(0), XmlElement).GetAttribute("Total")
+                    If totalCom = String.Empty Then totalCom = CType(Parrafos(0), XmlElement).GetAttribute("total")
                     ' The service receives the document as re-serialized by XmlDocument, not the
                     ' raw file. Load drops insignificant whitespace.
                     xmlData = xmlDoc.InnerXml
@@ -244,7 +251,7 @@ Public Class inicio
         ' The service takes an array of UUIDs; one entry is sent per file.
         Dim idCFDi(0) As Guid
         Call WriteToErrorLog("0610", "Proceso de cancelación", , 1)
-        If Not File.Exists(Application.StartupPath & "\" & llavePrivada) Then
+        If Not File.Exists(Path.Combine(Application.StartupPath, llavePrivada)) Then
             Call WriteToErrorLog("0620", "No existe llave privada " & llavePrivada, , 1)
             Return
         Else
@@ -261,9 +268,9 @@ Public Class inicio
             Call WriteToErrorLog("0650", "El xml no es válido", , 1)
             Return
         Else
-            rfcEmisor = Nodos(0).SelectSingleNode("@Rfc").InnerText
-            If rfcEmisor Is String.Empty Then
-                rfcEmisor = Nodos(0).SelectSingleNode("@rfc").InnerText
+            rfcEmisor = CType(Nodos(0), XmlElement).GetAttribute("Rfc")
+            If rfcEmisor = String.Empty Then
+                rfcEmisor = CType(Nodos(0), XmlElement).GetAttribute("rfc")
                 If rfcEmisor Is String.Empty Then
                     Call WriteToErrorLog("0660", "El CFDI no contiene RFC Emisor", , 1)
                     Return
