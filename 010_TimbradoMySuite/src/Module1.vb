@@ -93,7 +93,8 @@ Module Module1
             WriteToErrorLog(errLog, DateTime.Now.ToString & " " & Opcion & " " & Ambiente, , 1)
 
             Call ParamProxy(cProxy, aParamProxy)
-            Dim nomArch2 As String = cfdiBase.Substring(0, 12) & cfdiBase.Substring(cfdiBase.Length - 4, 4)
+            Dim nomArch2 As String = cfdiBase
+            If cfdiBase.Length >= 12 Then nomArch2 = cfdiBase.Substring(0, 12) & cfdiBase.Substring(cfdiBase.Length - 4, 4)
             If nomArch2.ToLower = nomArch Then
                 identificador = GetIdentificador(cfdiBase)
                 Call LeeArchivo(cfdiBase, comprobante)
@@ -124,11 +125,12 @@ Module Module1
                     Dim myCredential As New System.Net.NetworkCredential(aParamProxy(4), aParamProxy(5), aParamProxy(6))
                     webProxy.Credentials = myCredential
                 End If
+                WebRequest.DefaultWebProxy = webProxy
             End If
 
             WriteToErrorLog("0040", "Protocolo de seguridad", , 2)
             System.Net.ServicePointManager.Expect100Continue = False
-            System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls
+            System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls Or System.Net.SecurityProtocolType.Tls11 Or System.Net.SecurityProtocolType.Tls12
 
             WriteToErrorLog("0050", "Carga certificado", , 2)
             cert = New X509Certificate2(llavePrivada, claveLlavePrivada, X509KeyStorageFlags.DefaultKeySet)
@@ -153,11 +155,16 @@ Module Module1
                 Else
 
                     WriteToErrorLog("0110", "Carga xml", , 2)
-                    doc.Load(sRuta & cfdiBase)
+                    Try
+                        doc.Load(sRuta & cfdiBase)
 
-                    WriteToErrorLog("0120", "Lee xml", , 2)
-                    RfcEmisor = doc.GetElementsByTagName("Emisor", "http://www.sat.gob.mx/cfd/3")(0).Attributes("rfc").Value
-                    RfcReceptor = doc.GetElementsByTagName("Receptor", "http://www.sat.gob.mx/cfd/3")(0).Attributes("rfc").Value
+                        WriteToErrorLog("0120", "Lee xml", , 2)
+                        RfcEmisor = doc.GetElementsByTagName("Emisor", "http://www.sat.gob.mx/cfd/3")(0).Attributes("rfc").Value
+                        RfcReceptor = doc.GetElementsByTagName("Receptor", "http://www.sat.gob.mx/cfd/3")(0).Attributes("rfc").Value
+                    Catch ex As Exception
+                        WriteToErrorLog("0090", "Error al leer " & sRuta & cfdiBase & " " & ex.Message, , 1)
+                        Continue For
+                    End Try
 
                     If Ambiente = "T" Then
                         If RfcEmisor = "AAA010101AAA" Then
@@ -232,7 +239,7 @@ Module Module1
 
             WriteToErrorLog("1040", "ServicePointManager", , 2)
             System.Net.ServicePointManager.Expect100Continue = False
-            System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls
+            System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls Or System.Net.SecurityProtocolType.Tls11 Or System.Net.SecurityProtocolType.Tls12
 
             System.Net.ServicePointManager.ServerCertificateValidationCallback = AddressOf ValidarCertificado
 
@@ -250,6 +257,7 @@ Module Module1
 
             WriteToErrorLog("1070", "GetResponseStream", , 2)
             xmlResp.Load(myResp.GetResponseStream())
+            myResp.Close()
 
             If Not IsNothing(xmlResp) Then
                 WriteToErrorLog("1080", "Procesa respuesta", , 2)
@@ -410,7 +418,7 @@ Module Module1
 
             WriteToErrorLog("3060", "ServicePointManager", , 2)
             System.Net.ServicePointManager.Expect100Continue = False
-            System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls
+            System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls Or System.Net.SecurityProtocolType.Tls11 Or System.Net.SecurityProtocolType.Tls12
             System.Net.ServicePointManager.ServerCertificateValidationCallback = AddressOf ValidarCertificado
 
             WriteToErrorLog("3070", "GetRequestStream", , 2)
@@ -427,6 +435,7 @@ Module Module1
 
             WriteToErrorLog("3100", "GetResponseStream", , 2)
             xmlResp.Load(myResp.GetResponseStream())
+            myResp.Close()
 
             If Not IsNothing(xmlResp) Then
                 WriteToErrorLog("3110", "Procesa respuesta", , 2)
@@ -473,6 +482,8 @@ Module Module1
 
         Try
 
+            System.IO.File.Delete(sRuta & Replace(cfdiBase, ".xml", "_firma.xml"))
+
             ' Create a new CspParameters object to specify a key container.
             Dim cspParams As CspParameters = New CspParameters()
             cspParams.KeyContainerName = "XML_DSIG_RSA_KEY"
@@ -498,7 +509,7 @@ Module Module1
             nodoCancelacion.AppendChild(nodoFolios)
 
             WriteToErrorLog("2060", "Certificado", , 2)
-            Dim Certificado As New X509Certificate2(sRuta & llavePrivada, claveLlavePrivada)
+            Dim Certificado As New X509Certificate2(llavePrivada, claveLlavePrivada)
 
             WriteToErrorLog("2070", "Integra firma", , 2)
             xmlDSig.LoadXml(signXml(xmlDSig.OuterXml, Certificado))
@@ -512,7 +523,7 @@ Module Module1
             xmlDSig.Save(sRuta & Replace(cfdiBase, ".xml", "_firma.xml"))
 
         Catch e As Exception
-            Console.WriteLine(e.Message)
+            WriteToErrorLog("2080", "Firma() - " & e.Message, , 1)
         End Try
 
     End Sub
