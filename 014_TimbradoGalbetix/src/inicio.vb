@@ -104,8 +104,9 @@ Public Class inicio
         Dim cUUIDSustituye As String = ""
         ' Batch mode is detected from the first 12 and last 4 characters, compared
         ' case-insensitively. Example: "timbradoCFDI_lote1.ini" gives "timbradocfdi.ini". A name
-        ' shorter than 12 characters makes Substring throw before any file is processed.
-        cfdPaq = Archivo.Substring(0, 12) & Archivo.Substring(Archivo.Length - 4, 4)
+        ' shorter than 12 characters is taken as a single file.
+        cfdPaq = Archivo
+        If Archivo.Length >= 12 Then cfdPaq = Archivo.Substring(0, 12) & Archivo.Substring(Archivo.Length - 4, 4)
         lPaq = cfdPaq.ToLower = "timbradocfdi.ini"
 
         If lPaq Then
@@ -148,12 +149,13 @@ Public Class inicio
             If Opcion = "S" Then
                 'Separa el nombre del archivo de tipo CFDI y los datos de cancelación
                 Dim nPosXml As Integer = sArchivo.ToUpper.IndexOf(".XML")
-                Dim cArchivo As String = sArchivo.Substring(0, nPosXml + 4)
+                Dim cArchivo As String = sArchivo
+                If nPosXml >= 0 Then cArchivo = sArchivo.Substring(0, nPosXml + 4)
                 Dim aUUID As String()
                 ' The reason and replacement variables live outside the loop, so an entry holding
                 ' only a file name keeps the values of the previous entry. Only option S parses
                 ' them; under C both stay "".
-                If sArchivo.Length > nPosXml + 4 Then
+                If nPosXml >= 0 AndAlso sArchivo.Length > nPosXml + 4 Then
                     aUUID = sArchivo.Substring(nPosXml + 5).Split(" ")
                     cMotivoCancelacion = aUUID(0)
                     If aUUID.Length > 1 Then
@@ -321,7 +323,7 @@ Public Class inicio
 
 
                 WriteToErrorLog("1010", "Encabezado para solicitud de cancelación " & DateTime.Now.ToString(), "", 2)
-                If Not File.Exists(dRuta & KeyCertif) Then
+                If Not File.Exists(Application.StartupPath & "\" & KeyCertif) Then
                     WriteToErrorLog("1020", "No existe el archivo de llave privada " & KeyCertif, "", 1)
                 End If
 
@@ -554,7 +556,12 @@ Public Class inicio
 
         responseEstado = New XmlDocument
         responseEstado.XmlResolver = Nothing
-        responseEstado.Load(ruta & archivo)
+        Try
+            responseEstado.Load(ruta & archivo)
+        Catch ex As XmlException
+            WriteToErrorLog("1020", "El xml no es válido: " & ex.Message, "", 1)
+            Exit Sub
+        End Try
         WriteToErrorLog("1020", "Lee datos del archivo xml", "", 2)
 
         noeResp = responseEstado.GetElementsByTagName("tfd:TimbreFiscalDigital")
