@@ -186,7 +186,12 @@ Public Class inicio
                 Call WriteToErrorLog("0120", "No existe el archivo", , 1)
             Else
                 Dim xmlDoc As XmlDocument = New XmlDocument()
-                xmlDoc.Load(cFile & cArchivo)
+                Try
+                    xmlDoc.Load(cFile & cArchivo)
+                Catch ex As XmlException
+                    Call WriteToErrorLog("0140", "El xml no es válido: " & ex.Message, , 1)
+                    Continue For
+                End Try
                 Dim Parrafos As XmlNodeList
                 ' GetElementsByTagName matches the qualified name, so the document must use the
                 ' literal prefixes "cfdi" and "tfd". The same namespace under another prefix is

@@ -169,7 +169,12 @@ Public Class Inicio
             WriteToErrorLog("0003", "Lee archivo xml", , 2)
             doc = New XmlDocument  ' Objeto que almacena el archivo XMl
             doc.XmlResolver = Nothing
-            doc.Load(RuTaLoG & Archivo)  ' Carga Objeto XMl
+            Try
+                doc.Load(RuTaLoG & Archivo)  ' Carga Objeto XMl
+            Catch ex As XmlException
+                WriteToErrorLog("0003", "El xml no es válido: " & ex.Message, , 1)
+                Continue For
+            End Try
             ' The result is stored as the text True or False and converted back in the If tests.
             ' Only the literal retenciones prefix is recognised; any other document takes the CFDI
             ' path.
