@@ -61,4 +61,15 @@ Public Class CaldaLioTests
         Assert.Contains("0125 No existe certificado PFX", Leer(carpeta, "Errores/errlog.txt"))
         Assert.Equal("Vigente", StandIn.Timbrador.Estado(uuid))
     End Sub
+
+    <Fact>
+    Public Sub UnaListaSigueTrasUnArchivoQueNoEsXml()
+        Dim carpeta As String = Preparada()
+        Copiar(carpeta, "cfdi32.xml", "Recibos/uno.xml")
+        File.WriteAllText(Path.Combine(carpeta, "Recibos", "malo.xml"), "no es xml")
+        File.WriteAllText(Path.Combine(carpeta, "timbradocfdi06.ini"), "[RECIBOS]" & vbCrLf & "malo.xml" & vbCrLf & "uno.xml" & vbCrLf)
+        Correr(carpeta, "timbradocfdi06.ini", "T")
+        Assert.Contains("0003 El xml no es válido", Leer(carpeta, "Errores/errlog06.txt"))
+        Assert.Equal("Vigente", StandIn.Timbrador.Estado(UUIDDe(Leer(carpeta, "Recibos/uno.xml.out"))))
+    End Sub
 End Class

@@ -77,4 +77,18 @@ Public Class GalbetixTests
         Correr(carpeta, "no_existe_000.xml", "T")
         Assert.Contains("0002 No existe el archivo", Leer(carpeta, "Errores/errlog.txt"))
     End Sub
+
+    <Fact>
+    Public Sub UnaListaSigueTrasUnArchivoQueNoEsXmlOUnaLineaEnBlanco()
+        Dim carpeta As String = Preparada()
+        Dim uuid As String = Timbrado(carpeta, "Recibos/uno.xml")
+        File.WriteAllText(Path.Combine(carpeta, "Recibos", "malo.xml"), "no es xml")
+        File.WriteAllText(Path.Combine(carpeta, "timbradocfdi09.ini"), "[RECIBOS]" & vbCrLf & "malo.xml" & vbCrLf & "uno.xml" & vbCrLf)
+        Correr(carpeta, "timbradocfdi09.ini", "E")
+        Assert.Contains("<estado>Vigente</estado>", Leer(carpeta, "Recibos/uno.xml.out"))
+
+        File.WriteAllText(Path.Combine(carpeta, "timbradocfdi10.ini"), "[RECIBOS]" & vbCrLf & vbCrLf & "uno.xml 02" & vbCrLf)
+        Correr(carpeta, "timbradocfdi10.ini", "S")
+        Assert.Equal("Cancelado", StandIn.Timbrador.Estado(uuid))
+    End Sub
 End Class

@@ -54,4 +54,16 @@ Public Class MySuiteTests
         Assert.Contains("Archivo de certificado no encontrado", Leer(carpeta, "Errores/errlog.txt"))
         Assert.False(File.Exists(Path.Combine(carpeta, "factura_0001.xml.out")))
     End Sub
+
+    <Fact>
+    Public Sub CancelaUnaListaConLaLlaveJuntoAlExeTrasUnArchivoQueNoEsXml()
+        Dim carpeta As String = Preparada()
+        Dim uuid As String = Timbrado(carpeta, "Recibos/dos.xml", "cfdi32.xml")
+        File.WriteAllText(Path.Combine(carpeta, "Recibos", "malo.xml"), "no es xml")
+        File.WriteAllText(Path.Combine(carpeta, "timbradocfdi02.ini"), "[RECIBOS]" & vbCrLf & "malo.xml" & vbCrLf & "dos.xml" & vbCrLf)
+        Correr(carpeta, "timbradocfdi02.ini", "C")
+        Assert.Contains("0090 Error al leer", Leer(carpeta, "Errores/errlog.txt"))
+        Assert.Contains(uuid, Leer(carpeta, "Recibos/dos.xml.out"))
+        Assert.Equal("Cancelado", StandIn.Timbrador.Estado(uuid))
+    End Sub
 End Class

@@ -46,4 +46,18 @@ Public Class NorlalinTests
         Correr(carpeta, "no_existe_000.xml", "T", "T")
         Assert.Contains("0020 No existe el archivo", Leer(carpeta, "Errores/errlog.txt"))
     End Sub
+
+    <Fact>
+    Public Sub UnaListaSigueTrasUnArchivoQueNoEsXmlYUnoConVersionEnMinuscula()
+        Dim carpeta As String = Preparar("008_TimbradoNorlalin", Exe)
+        Copiar(carpeta, "cfdi32.xml", "Recibos/viejo.xml")
+        Copiar(carpeta, "cfdi1.xml", "Recibos/uno.xml")
+        File.WriteAllText(Path.Combine(carpeta, "Recibos", "malo.xml"), "no es xml")
+        File.WriteAllText(Path.Combine(carpeta, "timbradocfdi06.ini"), "[RECIBOS]" & vbCrLf & "malo.xml" & vbCrLf & "viejo.xml" & vbCrLf & "uno.xml" & vbCrLf)
+        Correr(carpeta, "timbradocfdi06.ini", "T", "T")
+        Dim registro As String = Leer(carpeta, "Errores/errlog06.txt")
+        Assert.Contains("0060 El xml no es válido", registro)
+        Assert.Contains("0080 El archivo xml no corresponde a un CFDi v3.3", registro)
+        Assert.Equal("Vigente", StandIn.Timbrador.Estado(UUIDDe(Leer(carpeta, "Recibos/uno.xml.out"))))
+    End Sub
 End Class

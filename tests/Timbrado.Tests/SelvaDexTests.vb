@@ -47,4 +47,23 @@ Public Class SelvaDexTests
         Correr(carpeta, "no_existe_000.xml", "T")
         Assert.Contains("No existe el archivo", Leer(carpeta, "Errores/errlog.txt"))
     End Sub
+
+    <Fact>
+    Public Sub UnaListaSigueTrasUnArchivoQueNoEsXml()
+        Dim carpeta As String = Preparar("003_TimbradoSelvaDex", Exe)
+        Copiar(carpeta, "cfdi1.xml", "Recibos/uno.xml")
+        File.WriteAllText(Path.Combine(carpeta, "Recibos", "malo.xml"), "no es xml")
+        File.WriteAllText(Path.Combine(carpeta, "timbradocfdi02.ini"), "[RECIBOS]" & vbCrLf & "malo.xml" & vbCrLf & "uno.xml" & vbCrLf)
+        Correr(carpeta, "timbradocfdi02.ini", "T")
+        Assert.Contains("Error al leer", Leer(carpeta, "Errores/errlog.txt"))
+        Assert.Equal("Vigente", StandIn.Timbrador.Estado(UUIDDe(Leer(carpeta, "Recibos/uno.xml.out"))))
+    End Sub
+
+    <Fact>
+    Public Sub UnNombreCortoEsUnSoloArchivo()
+        Dim carpeta As String = Preparar("003_TimbradoSelvaDex", Exe)
+        Copiar(carpeta, "cfdi1.xml", "f.xml")
+        Correr(carpeta, "f.xml", "T")
+        Assert.Equal("Vigente", StandIn.Timbrador.Estado(UUIDDe(Leer(carpeta, "f.xml.out"))))
+    End Sub
 End Class

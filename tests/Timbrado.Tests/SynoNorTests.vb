@@ -61,4 +61,24 @@ Public Class SynoNorTests
         Assert.Contains("0030 No existe archivo de llave privada", Leer(carpeta, "Errores/errlog.txt"))
         Assert.Equal("Vigente", StandIn.Timbrador.Estado(uuid))
     End Sub
+
+    <Fact>
+    Public Sub CancelaEnMinusculasUnCfdiConVersionYRfcEnMinuscula()
+        Dim carpeta As String = Preparada()
+        Dim uuid As String = Timbrado(carpeta, "factura_0002.xml", "cfdi32.xml")
+        Correr(carpeta, "factura_0002.xml", "c")
+        Assert.StartsWith("<Acuse", Leer(carpeta, "factura_0002.xml.out"))
+        Assert.Equal("Cancelado", StandIn.Timbrador.Estado(uuid))
+    End Sub
+
+    <Fact>
+    Public Sub UnaListaDeSolicitudesSigueTrasUnaLineaEnBlancoYUnArchivoQueNoEsXml()
+        Dim carpeta As String = Preparada()
+        Dim uuid As String = Timbrado(carpeta, "Recibos/uno.xml")
+        File.WriteAllText(Path.Combine(carpeta, "Recibos", "malo.xml"), "no es xml")
+        File.WriteAllText(Path.Combine(carpeta, "timbradocfdi_04.ini"), "[RECIBOS]" & vbCrLf & vbCrLf & "malo.xml 02" & vbCrLf & "uno.xml 02" & vbCrLf)
+        Correr(carpeta, "timbradocfdi_04.ini", "S")
+        Assert.Contains("0140 El xml no es válido", Leer(carpeta, "Errores/errlog_04.txt"))
+        Assert.Equal("Cancelado", StandIn.Timbrador.Estado(uuid))
+    End Sub
 End Class
