@@ -82,7 +82,7 @@ Public Class inicio
 
         ' This is a process-wide setting. It applies to every request this run creates, including
         ' those built in the other branches.
-        ServicePointManager.SecurityProtocol = CType(3072, SecurityProtocolType)
+        ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
         Dim myProxy As New WebProxy()
 
@@ -247,7 +247,7 @@ Public Class inicio
                 ' is 4 characters but 5 UTF-8 bytes.
                 byteData = System.Text.Encoding.UTF8.GetBytes(postData)
 
-                Solicitud.ContentLength = CLng(byteData.Length)
+                Solicitud.ContentLength = byteData.Length
                 'Ejecuta la consulta al WS
                 Try
 
@@ -389,7 +389,7 @@ Public Class inicio
                 WriteToErrorLog("1060", postData, "", 2)
 
                 byteData = ascii.GetBytes(postData)
-                Solicitud.ContentLength = CLng(byteData.Length)
+                Solicitud.ContentLength = byteData.Length
                 ' Closes the connection after this request instead of keeping it for the next
                 ' entry.
                 Solicitud.KeepAlive = False
@@ -592,14 +592,14 @@ Public Class inicio
                              "<soapenv:Header/><soapenv:Body><tem:Consulta><tem:expresionImpresa>" & pKey & _
                              "</tem:expresionImpresa></tem:Consulta></soapenv:Body></soapenv:Envelope>")
 
-        WriteToErrorLog("1060", CStr(postDataEstado), "", 2)
+        WriteToErrorLog("1060", postDataEstado, "", 2)
 
         'Ejecuta la consulta al WS
         Try
 
             WriteToErrorLog("1110", "Ejecuta consulta", "", 2)
             byteDataEstado = ascii.GetBytes(postDataEstado)
-            Solicitud.ContentLength = CLng(byteDataEstado.Length)
+            Solicitud.ContentLength = byteDataEstado.Length
             Solicitud.KeepAlive = False
             requestStreamEstado = Solicitud.GetRequestStream()
             requestStreamEstado.Write(byteDataEstado, 0, byteDataEstado.Length)
@@ -719,12 +719,12 @@ Public Class inicio
         postData += (String.Format("<soapenv:Envelope xmlns:soapenv=""http://schemas.xmlsoap.org/soap/envelope/""><soapenv:Body>" & _
             "<CancelaCFD xmlns=""http://cancelacfd.sat.gob.mx"">" & docTimbrado.InnerXml & _
             "</CancelaCFD></soapenv:Body></soapenv:Envelope>"))
-        WriteToErrorLog("1060", CStr(postData), "", 2)
+        WriteToErrorLog("1060", postData, "", 2)
 
         byteData = ascii.GetBytes(postData)
         ' This replaces the ContentLength set by the caller, so it always matches the ASCII body
         ' written below.
-        Solicitud.ContentLength = CLng(byteData.Length)
+        Solicitud.ContentLength = byteData.Length
         Solicitud.KeepAlive = False
 
         'Ejecuta la consulta al WS
