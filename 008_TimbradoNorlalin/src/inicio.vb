@@ -174,11 +174,10 @@ Public Class inicio
                 End If
                 WriteToErrorLog("0050", "Lee versión del xml", "", 2)
                 ' Falls back to a lowercase version attribute.
-                cVersion = ""
-                If xNodeList.Item(0).SelectSingleNode("@Version") IsNot Nothing Then cVersion = xNodeList.Item(0).SelectSingleNode("@Version").InnerText
+                cVersion = CType(xNodeList.Item(0), XmlElement).GetAttribute("Version")
 
                 If cVersion = String.Empty Then
-                    If xNodeList.Item(0).SelectSingleNode("@version") IsNot Nothing Then cVersion = xNodeList.Item(0).SelectSingleNode("@version").InnerText
+                    cVersion = CType(xNodeList.Item(0), XmlElement).GetAttribute("version")
                     If cVersion = String.Empty Then
                         WriteToErrorLog("0060", "El xml no es válido", "", 1)
                         Continue For
