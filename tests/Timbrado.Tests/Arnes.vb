@@ -64,6 +64,11 @@ Public Module Arnes
         Return destino
     End Function
 
+    ''' <summary>Writes a list file: the [RECIBOS] header, then one entry a line.</summary>
+    Public Sub Lista(ByVal carpeta As String, ByVal nombre As String, ByVal ParamArray entradas() As String)
+        File.WriteAllText(Path.Combine(carpeta, nombre), "[RECIBOS]" & vbCrLf & String.Join(vbCrLf, entradas) & vbCrLf)
+    End Sub
+
     ''' <summary>Runs the exe in its folder with MONO_IOMAP=all; returns what it printed.</summary>
     Public Function Ejecutar(ByVal carpeta As String, ByVal exe As String, ByVal ParamArray argumentos() As String) As String
         Dim inicio As New ProcessStartInfo("mono", exe & " " & String.Join(" ", argumentos.Select(Function(a) """" & a & """"))) With {
