@@ -109,9 +109,9 @@ namespace SIFENWS
                         {
                             Logger.Info("Compressão e transmissão assíncrona: criando arquivo ZIP");
                             // The archive sits beside the folder, e.g. "C:\\in\\" + "lot1" gives
-                            // "C:\\in\\lot1.zip". CreateFromDirectory throws if that file already
-                            // exists.
+                            // "C:\\in\\lot1.zip". The archive of an earlier run is replaced.
                             string strZip = (strPath + strDir).TrimEnd('\\', '/') + ".zip";
+                            File.Delete(strZip);
                             ZipFile.CreateFromDirectory(strPath + strDir, strZip);
                             string strZipBase64 = Convert.ToBase64String(File.ReadAllBytes(strZip));
                             Logger.Info("Enviando documento ZIP ao SIFEN");

@@ -86,7 +86,7 @@ namespace Timbrado.CSharp.Tests
         }
 
         [Fact]
-        public void UnLoteConSeparadorFinalSeComprimeJuntoALaCarpeta()
+        public void UnLoteConSeparadorFinalSeComprimeJuntoALaCarpetaYSeReenvia()
         {
             string carpeta = Preparada();
             string uno = DE(carpeta, "lote/uno.xml");
@@ -94,6 +94,11 @@ namespace Timbrado.CSharp.Tests
             Correr(carpeta, "envio.xml", "T", "x", "ZIP", "lote/");
             Assert.Contains("<dCodRes>0300</dCodRes>", Leer(carpeta, "envio.xml.out"));
             Assert.True(Recibido(uno));
+
+            string dos = DE(carpeta, "lote/dos.xml");
+            Correr(carpeta, "dos.xml", "T", "x", "A", "lote/");
+            Assert.Equal(0, Correr(carpeta, "envio.xml", "T", "x", "ZIP", "lote/"));
+            Assert.True(Recibido(dos));
         }
 
         [Fact]
