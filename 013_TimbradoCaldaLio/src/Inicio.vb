@@ -221,6 +221,7 @@ Public Class Inicio
                 WriteToErrorLog("0104", "Solicitud de Cancelacion", , 2)
                 Try
                     ' Buscar y asigna el UID
+                    uid = ""
                     nl = doc.GetElementsByTagName("tfd:TimbreFiscalDigital")
                     If nl.Count > 0 Then
                         uid = nl.Item(0).SelectSingleNode("@UUID").InnerText
@@ -262,6 +263,7 @@ Public Class Inicio
                     End If
                     ms = New MemoryStream(docUTF8)
                     rDoc.Load(ms)
+                    CodRep = ""
                     nl = rDoc.GetElementsByTagName("CancelacionResponse")
                     If nl.Count > 0 Then
                         CodRep = nl.Item(0).SelectSingleNode("@code").InnerText

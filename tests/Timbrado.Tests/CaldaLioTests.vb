@@ -72,4 +72,15 @@ Public Class CaldaLioTests
         Assert.Contains("0003 El xml no es válido", Leer(carpeta, "Errores/errlog06.txt"))
         Assert.Equal("Vigente", StandIn.Timbrador.Estado(UUIDDe(Leer(carpeta, "Recibos/uno.xml.out"))))
     End Sub
+
+    <Fact>
+    Public Sub UnaListaNoCancelaUnArchivoSinTimbreConElUUIDDelAnterior()
+        Dim carpeta As String = Preparada()
+        Dim uuid As String = Timbrado(carpeta, "Recibos/uno.xml", "cfdi32.xml")
+        Copiar(carpeta, "cfdi32.xml", "Recibos/dos.xml")
+        Lista(carpeta, "timbradocfdi07.ini", "uno.xml", "dos.xml")
+        Correr(carpeta, "timbradocfdi07.ini", "C")
+        Assert.Equal("Cancelado", StandIn.Timbrador.Estado(uuid))
+        Assert.DoesNotContain(uuid, Leer(carpeta, "Recibos/dos.xml.out"))
+    End Sub
 End Class
