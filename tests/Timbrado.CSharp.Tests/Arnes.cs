@@ -7,6 +7,10 @@ using System.Linq;
 using System.Net;
 using System.Net.Sockets;
 
+// Test classes run one after another: Mono 6.8 now and then dies (SIGSEGV) when several test
+// threads load and compile their methods at once.
+[assembly: Xunit.CollectionBehavior(DisableTestParallelization = true)]
+
 namespace Timbrado.CSharp.Tests
 {
     static class Arnes

@@ -4,6 +4,10 @@ Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 
+' Test classes run one after another: Mono 6.8 now and then dies (SIGSEGV) when several test
+' threads load and compile their methods at once.
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Module Arnes
     Private ReadOnly candado As New Object
     Private _puerto As Integer
